@@ -235,6 +235,8 @@ Partial Public Class MainForm
     Private Sub btnRescan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRescan.Click
         ListView1.Items.Clear()
         ListView1.Groups.Clear()
+        ' Inside MainForm the name Smart binds to the tab page field SMART; this local takes it.
+        Dim Smart As New Smart
         ' GetPhysicalDrives returns a count, so this is the last index. With zero drives it is -1
         ' and the loop body never runs.
         Dim ms As Integer = Smart.GetPhysicalDrives() - 1

@@ -96,6 +96,13 @@ Namespace My.Resources
             End Get
         End Property
         
+        Friend ReadOnly Property SSonic() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("SSonic", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
         Friend ReadOnly Property Warning() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("Warning", resourceCulture)
