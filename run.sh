@@ -18,6 +18,9 @@ export SystemRoot=$out/windows
 # The program joins paths with backslashes; this lets Mono read them as separators.
 export MONO_IOMAP=all
 
+# The update server: the file that holds the newest version number.
+sed -i "/name=\"UpdateURL\"/{n;s|<value>.*</value>|<value>file://$here/stubs/update/version.txt</value>|}" "$out/SMGRpro.exe.config"
+
 # The launcher named after the assembly, which the program starts again after a change of its
 # start-up entries.
 printf '#!/bin/sh\nexec mono "%s/SMGRpro.exe" "$@"\n' "$out" > "$out/SMGRpro"

@@ -1,0 +1,111 @@
+Imports Microsoft.Win32
+
+Public Class StartupEntriesTests
+
+    Public Sub New()
+        Init()
+    End Sub
+
+    Private Shared Function Grid(ByVal dgv As DataGridView) As Dictionary(Of String, String)
+        Return dgv.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).ToDictionary(Function(r) CStr(r.Cells(0).Value), Function(r) CStr(r.Cells(1).Value))
+    End Function
+
+    <Fact>
+    Public Sub AllUsersGridDisableAllRestoreAllAndSwitchOneEntry()
+        SetRun(Registry.LocalMachine, "Tray", "C:\Tray\tray.exe -min", "Printer", "rundll32 printui.dll,Start", "Old", "rem C:\Old\old.exe")
+        Using f As MainForm = ShowMainForm()
+            ShowTab(f, f.TabPage1)
+            Assert.Equal(New Dictionary(Of String, String) From {{"Tray", "true"}, {"Printer", "true"}, {"Old", "false"}}, Grid(f.dgvLM))
+            Assert.True(f.btnDisableLM.Enabled)
+            Assert.True(f.btnRestoreLM.Enabled)
+
+            f.btnDisableLM.PerformClick()
+            Assert.Equal("rem C:\Tray\tray.exe -min", RunValue(Registry.LocalMachine, "Tray"))
+            ' An entry already disabled gets no second prefix.
+            Assert.Equal("rem C:\Old\old.exe", RunValue(Registry.LocalMachine, "Old"))
+            Assert.All(Grid(f.dgvLM).Values, Sub(active) Assert.Equal("false", active))
+            Assert.False(f.btnDisableLM.Enabled)
+            Assert.True(f.btnRestoreLM.Enabled)
+
+            f.btnRestoreLM.PerformClick()
+            Assert.Equal("C:\Tray\tray.exe -min", RunValue(Registry.LocalMachine, "Tray"))
+            Assert.Equal("C:\Old\old.exe", RunValue(Registry.LocalMachine, "Old"))
+            Assert.All(Grid(f.dgvLM).Values, Sub(active) Assert.Equal("true", active))
+            Assert.True(f.btnDisableLM.Enabled)
+            Assert.False(f.btnRestoreLM.Enabled)
+
+            ' The check box of one entry: cleared disables it, set enables it again.
+            Dim row As Integer = f.dgvLM.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "Printer").Index
+            f.dgvLM.Rows(row).Cells(1).Value = "false"
+            CallPrivate(f, "dgvlm_CellContentClick", f.dgvLM, New DataGridViewCellEventArgs(1, row))
+            Assert.Equal("rem rundll32 printui.dll,Start", RunValue(Registry.LocalMachine, "Printer"))
+            Assert.True(f.btnRestoreLM.Enabled)
+            f.dgvLM.Rows(row).Cells(1).Value = "true"
+            CallPrivate(f, "dgvlm_CellContentClick", f.dgvLM, New DataGridViewCellEventArgs(1, row))
+            Assert.Equal("rundll32 printui.dll,Start", RunValue(Registry.LocalMachine, "Printer"))
+            Assert.False(f.btnRestoreLM.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CurrentUserGridDisableAllRestoreAllAndSwitchOneEntry()
+        SetRun(Registry.CurrentUser, "Notes", "C:\Notes\notes.exe", "Backup", "rem C:\Tools\backup.vbs")
+        Using f As MainForm = ShowMainForm()
+            ShowTab(f, f.TabPage2)
+            Assert.Equal(New Dictionary(Of String, String) From {{"Notes", "true"}, {"Backup", "false"}}, Grid(f.dgvCU))
+
+            f.btnDisableCU.PerformClick()
+            Assert.Equal("rem C:\Notes\notes.exe", RunValue(Registry.CurrentUser, "Notes"))
+            Assert.False(f.btnDisableCU.Enabled)
+            f.btnRestoreCU.PerformClick()
+            Assert.Equal("C:\Tools\backup.vbs", RunValue(Registry.CurrentUser, "Backup"))
+            Assert.Equal(New Dictionary(Of String, String) From {{"Notes", "true"}, {"Backup", "true"}}, Grid(f.dgvCU))
+            Assert.False(f.btnRestoreCU.Enabled)
+
+            Dim row As Integer = f.dgvCU.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "Notes").Index
+            f.dgvCU.Rows(row).Cells(1).Value = "false"
+            CallPrivate(f, "dgvcu_CellContentClick", f.dgvCU, New DataGridViewCellEventArgs(1, row))
+            Assert.Equal("rem C:\Notes\notes.exe", RunValue(Registry.CurrentUser, "Notes"))
+            f.dgvCU.Rows(row).Cells(1).Value = "true"
+            CallPrivate(f, "dgvcu_CellContentClick", f.dgvCU, New DataGridViewCellEventArgs(1, row))
+            Assert.Equal("C:\Notes\notes.exe", RunValue(Registry.CurrentUser, "Notes"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AddAndRemoveAnEntryForAllUsersAndTheCurrentUser()
+        ' The main form's Load needs at least one entry in each Run key.
+        SetRun(Registry.LocalMachine, "Keep", "C:\Keep\keep.exe")
+        SetRun(Registry.CurrentUser, "Keep", "C:\Keep\keep.exe")
+        Using f As New MainForm
+            CallPrivate(f, "AddCurrentKeyLM", "Added", "/opt/added/added.exe")
+            CallPrivate(f, "AddCurrentKeyCU", "Mine", "/opt/mine/mine.sh")
+            Assert.Equal("/opt/added/added.exe", RunValue(Registry.LocalMachine, "Added"))
+            Assert.Equal("/opt/mine/mine.sh", RunValue(Registry.CurrentUser, "Mine"))
+            CallPrivate(f, "RemoveCurrentKeyLM", "Added")
+            CallPrivate(f, "RemoveCurrentKeyCU", "Mine")
+            Assert.Null(RunValue(Registry.LocalMachine, "Added"))
+            Assert.Null(RunValue(Registry.CurrentUser, "Mine"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AnEntryIsActiveAsProgramOrScriptWithoutRemOrAsRundll32()
+        SetRun(Registry.LocalMachine, "Exe", "C:\A\a.EXE", "Script", "wscript C:\A\b.vbs", "Dll", "RUNDLL32 x.dll,Go", "Batch", "C:\A\c.bat", "Upper", "REM C:\A\d.exe")
+        Using f As MainForm = ShowMainForm()
+            ShowTab(f, f.TabPage1)
+            Assert.Equal(New Dictionary(Of String, String) From {{"Exe", "true"}, {"Script", "true"}, {"Dll", "true"}, {"Batch", "false"}, {"Upper", "false"}}, Grid(f.dgvLM))
+            ' Reading ignores the case of "rem", restoring all does not.
+            Assert.True(f.btnRestoreLM.Enabled)
+            f.btnRestoreLM.PerformClick()
+            Assert.Equal("REM C:\A\d.exe", RunValue(Registry.LocalMachine, "Upper"))
+            ' A value missing from the registry is not written when its box is switched.
+            Dim row As Integer = f.dgvLM.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "Batch").Index
+            SetRun(Registry.LocalMachine, "Exe", "C:\A\a.EXE")
+            f.dgvLM.Rows(row).Cells(1).Value = "false"
+            CallPrivate(f, "dgvlm_CellContentClick", f.dgvLM, New DataGridViewCellEventArgs(1, row))
+            Assert.Null(RunValue(Registry.LocalMachine, "Batch"))
+        End Using
+    End Sub
+
+End Class

@@ -1,0 +1,108 @@
+Imports System.IO
+Imports System.Reflection
+Imports Microsoft.Win32
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' What the tests share: Mono's registry, HOME and the Windows folder under the folder that
+''' test.runsettings names, seeded once from stubs/; ways to reach the program's private members,
+''' to show the main form and to answer its message boxes.
+''' </summary>
+Friend Module TestEnv
+
+    Friend ReadOnly Root As String = Path.GetDirectoryName(Environment.GetEnvironmentVariable("MONO_REGISTRY_PATH"))
+    Friend ReadOnly Seed As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "stubs")
+    Friend Const RunKey As String = "Software\Microsoft\Windows\CurrentVersion\Run"
+    Private ready As Boolean
+
+    Friend Sub Init()
+        If ready Then Return
+        ready = True
+        ' The registry is read from these folders only when it is first used, after this.
+        Dim machine As String = Path.Combine(Root, "machine")
+        If Directory.Exists(machine) Then Directory.Delete(machine, True)
+        Dim user As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), ".mono", "registry")
+        If Directory.Exists(user) Then Directory.Delete(user, True)
+        My.Computer.FileSystem.CopyDirectory(Path.Combine(Seed, "registry", "LocalMachine"), Path.Combine(machine, "LocalMachine"))
+        My.Computer.FileSystem.CopyDirectory(Path.Combine(Seed, "registry", "CurrentUser"), Path.Combine(user, "CurrentUser"))
+        Environment.SetEnvironmentVariable("SystemRoot", Path.Combine(Root, "windows"))
+        ' loadGrid writes its XML files into the working folder.
+        Directory.SetCurrentDirectory(Root)
+    End Sub
+
+    ''' <summary>Replaces all values of a Run key.</summary>
+    Friend Sub SetRun(ByVal hive As RegistryKey, ByVal ParamArray pairs() As String)
+        Dim key As RegistryKey = hive.OpenSubKey(RunKey, True)
+        For Each name As String In key.GetValueNames
+            key.DeleteValue(name)
+        Next
+        For i As Integer = 0 To pairs.Length - 1 Step 2
+            key.SetValue(pairs(i), pairs(i + 1))
+        Next
+        key.Close()
+    End Sub
+
+    Friend Function RunValue(ByVal hive As RegistryKey, ByVal name As String) As String
+        Dim key As RegistryKey = hive.OpenSubKey(RunKey)
+        RunValue = CStr(key.GetValue(name))
+        key.Close()
+    End Function
+
+    Friend Function CallPrivate(ByVal target As Object, ByVal name As String, ByVal ParamArray args() As Object) As Object
+        Dim type As Type = If(TypeOf target Is Type, CType(target, Type), target.GetType())
+        Dim method As MethodInfo = type.GetMethods(BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static).First(Function(m) m.Name = name AndAlso m.GetParameters.Length = args.Length)
+        Try
+            Return method.Invoke(If(TypeOf target Is Type, Nothing, target), args)
+        Catch ex As TargetInvocationException
+            Throw ex.InnerException
+        End Try
+    End Function
+
+    Friend Function GetPrivate(ByVal target As Object, ByVal name As String) As Object
+        Return target.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(target)
+    End Function
+
+    Friend Sub SetPrivate(ByVal target As Object, ByVal name As String, ByVal value As Object)
+        target.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(target, value)
+    End Sub
+
+    ''' <summary>A main form, shown, so that its Load handler has run.</summary>
+    Friend Function ShowMainForm() As MainForm
+        Dim form As New MainForm
+        form.Show()
+        Application.DoEvents()
+        Return form
+    End Function
+
+    Friend Sub ShowTab(ByVal form As MainForm, ByVal page As TabPage)
+        form.TabControl1.SelectedTab = page
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' Runs action, answers the message box it shows with result and returns that box's text
+    ''' (Nothing when it showed none).
+    ''' </summary>
+    Friend Function AnswerMessageBox(ByVal result As DialogResult, ByVal action As Action) As String
+        Dim text As String = Nothing
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   Dim box As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm")
+                                   If box Is Nothing Then Return
+                                   timer.Stop()
+                                   text = CStr(GetPrivate(box, "msgbox_text"))
+                                   box.DialogResult = result
+                               End Sub
+        timer.Start()
+        action()
+        timer.Dispose()
+        Return text
+    End Function
+
+    Friend Function OpenForm(Of T As Form)() As T
+        Application.DoEvents()
+        Return Application.OpenForms.OfType(Of T).Last()
+    End Function
+
+End Module
