@@ -18,6 +18,12 @@ export SystemRoot=$out/windows
 # The program joins paths with backslashes; this lets Mono read them as separators.
 export MONO_IOMAP=all
 
+# The stores of the service manager and the disks, kept beside the program once they are there.
+cp -n "$here/stubs/services/services.txt" "$here/stubs/disks/disks.txt" "$out/"
+
+# Windows programs started by name.
+export PATH=$here/stubs/bin:$PATH
+
 # The update server: the file that holds the newest version number.
 sed -i "/name=\"UpdateURL\"/{n;s|<value>.*</value>|<value>file://$here/stubs/update/version.txt</value>|}" "$out/SMGRpro.exe.config"
 

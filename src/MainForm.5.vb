@@ -623,7 +623,7 @@ Partial Public Class MainForm
             ' request is sent, without waiting for the service to change state.
             msvc.Pause()
             fUpdatingUI = True
-            UpdateUIForSelectedService()
+            UpdateServiceStatus()
             fUpdatingUI = False
         Catch ex As Exception
             MessageBox.Show(ex.Message, ex.Source, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -634,7 +634,7 @@ Partial Public Class MainForm
             ' Continue likewise returns before the service has left the Paused state.
             msvc.Continue()
             fUpdatingUI = True
-            UpdateUIForSelectedService()
+            UpdateServiceStatus()
             fUpdatingUI = False
         Catch ex As Exception
             MessageBox.Show(ex.Message, ex.Source, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -646,7 +646,7 @@ Partial Public Class MainForm
             ' the state read right after the request.
             msvc.Start()
             fUpdatingUI = True
-            UpdateUIForSelectedService()
+            UpdateServiceStatus()
             fUpdatingUI = False
         Catch ex As Exception
             MessageBox.Show(ex.Message, ex.Source, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -657,7 +657,7 @@ Partial Public Class MainForm
             ' Stop returns before the service reaches Stopped.
             msvc.Stop()
             fUpdatingUI = True
-            UpdateUIForSelectedService()
+            UpdateServiceStatus()
             fUpdatingUI = False
         Catch ex As Exception
             MessageBox.Show(ex.Message, ex.Source, MessageBoxButtons.OK, MessageBoxIcon.Error)

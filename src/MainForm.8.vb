@@ -303,7 +303,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub llCSVFile_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub llCSVFile_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llCSVFile.LinkClicked
         Try
             System.Diagnostics.Process.Start(llCSVFile.Text)
         Catch ex As Exception

@@ -54,10 +54,10 @@ Public Class MenuTests
     <Fact>
     Public Sub StoreAndVersionsInfoShowTheirMessages()
         Using f As New MainForm
-            Dim store As String = AnswerMessageBox(DialogResult.OK, Sub() f.StoreToolStripMenuItem.PerformClick())
+            Dim store As String = AnswerMessageBoxes(DialogResult.OK, Sub() f.StoreToolStripMenuItem.PerformClick()).Single
             Assert.Equal(Application.CommonAppDataPath, store)
             Assert.True(Directory.Exists(store))
-            Dim versions As String = AnswerMessageBox(DialogResult.OK, Sub() f.VersionsInfoToolStripMenuItem.PerformClick())
+            Dim versions As String = AnswerMessageBoxes(DialogResult.OK, Sub() f.VersionsInfoToolStripMenuItem.PerformClick()).Single
             Assert.Equal("Current Version: " & SMGRpro.My.Application.Info.Version.ToString, versions)
         End Using
     End Sub

@@ -51,11 +51,11 @@ Public Class PrefetchTests
             Assert.Equal(2, pf.ImageIndex)
             Assert.Equal("0.00 KB", pf.SubItems(1).Text)
 
-            Dim text As String = AnswerMessageBox(DialogResult.No, Sub() CallPrivate(f, "llClearPrefetchedFiles_LinkClicked", f.llClearPrefetchedFiles, Nothing))
+            Dim text As String = AnswerMessageBoxes(DialogResult.No, Sub() CallPrivate(f, "llClearPrefetchedFiles_LinkClicked", f.llClearPrefetchedFiles, Nothing)).Single
             Assert.Equal("All prefetched files will be deleted", text)
             Assert.Equal(4, f.lvPrefetch.Items.Count)
 
-            AnswerMessageBox(DialogResult.Yes, Sub() CallPrivate(f, "llClearPrefetchedFiles_LinkClicked", f.llClearPrefetchedFiles, Nothing))
+            AnswerMessageBoxes(DialogResult.Yes, Sub() CallPrivate(f, "llClearPrefetchedFiles_LinkClicked", f.llClearPrefetchedFiles, Nothing))
             Assert.Empty(Directory.GetFiles(folder))
             Assert.Empty(f.lvPrefetch.Items)
 

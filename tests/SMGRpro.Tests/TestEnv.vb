@@ -27,6 +27,9 @@ Friend Module TestEnv
         My.Computer.FileSystem.CopyDirectory(Path.Combine(Seed, "registry", "LocalMachine"), Path.Combine(machine, "LocalMachine"))
         My.Computer.FileSystem.CopyDirectory(Path.Combine(Seed, "registry", "CurrentUser"), Path.Combine(user, "CurrentUser"))
         Environment.SetEnvironmentVariable("SystemRoot", Path.Combine(Root, "windows"))
+        ' The service and disk stand-ins keep their stores beside the program.
+        File.Copy(Path.Combine(Seed, "services", "services.txt"), Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "services.txt"), True)
+        File.Copy(Path.Combine(Seed, "disks", "disks.txt"), Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "disks.txt"), True)
         ' loadGrid writes its XML files into the working folder.
         Directory.SetCurrentDirectory(Root)
     End Sub
@@ -81,24 +84,39 @@ Friend Module TestEnv
     End Sub
 
     ''' <summary>
-    ''' Runs action, answers the message box it shows with result and returns that box's text
-    ''' (Nothing when it showed none).
+    ''' Runs action, answers each message box it shows with result and returns their texts.
     ''' </summary>
-    Friend Function AnswerMessageBox(ByVal result As DialogResult, ByVal action As Action) As String
-        Dim text As String = Nothing
+    Friend Function AnswerMessageBoxes(ByVal result As DialogResult, ByVal action As Action) As List(Of String)
+        Dim texts As New List(Of String)
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
-                                   Dim box As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm")
-                                   If box Is Nothing Then Return
-                                   timer.Stop()
-                                   text = CStr(GetPrivate(box, "msgbox_text"))
-                                   box.DialogResult = result
+                                   For Each box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.Visible).ToList
+                                       texts.Add(CStr(GetPrivate(box, "msgbox_text")))
+                                       box.DialogResult = result
+                                   Next
                                End Sub
         timer.Start()
         action()
         timer.Dispose()
-        Return text
+        Return texts
     End Function
+
+    ''' <summary>Runs action and answers the file dialog it shows with fileName.</summary>
+    Friend Sub AnswerFileDialog(ByVal fileName As String, ByVal action As Action)
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   Dim form As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "DialogForm" AndAlso f.Visible)
+                                   If form Is Nothing Then Return
+                                   timer.Stop()
+                                   Dim dialog As Object = form.GetType().GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).First(Function(fi) GetType(CommonDialog).IsAssignableFrom(fi.FieldType)).GetValue(form)
+                                   Dim fields As Func(Of String, Object) = Function(n) GetType(FileDialog).GetField(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog)
+                                   CType(fields("fileNameComboBox"), ComboBox).Text = fileName
+                                   CType(fields("openSaveButton"), Button).PerformClick()
+                               End Sub
+        timer.Start()
+        action()
+        timer.Dispose()
+    End Sub
 
     Friend Function OpenForm(Of T As Form)() As T
         Application.DoEvents()
