@@ -1,6 +1,4 @@
-Imports System.Globalization
 Imports System.IO
-Imports System.Threading
 
 Public Class HelperTests
 
@@ -64,9 +62,7 @@ Public Class HelperTests
 
     <Fact>
     Public Sub SizesAndFrequenciesAreFormattedByRange()
-        Dim culture As CultureInfo = Thread.CurrentThread.CurrentCulture
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("en-US")
-        Try
+        InCulture("en-US", Sub()
             Dim bytes = Function(b As ULong) CallPrivate(GetType(MainForm), "FormatBytes", b)
             Assert.Equal("1.50 GB", bytes(1610612736UL))
             Assert.Equal("1,024 MB", bytes(1073741823UL))
@@ -87,9 +83,7 @@ Public Class HelperTests
                 Assert.Equal("8.00 EB", f.MakeNiceSize(Long.MaxValue))
                 Assert.Equal("-5.00 B", f.MakeNiceSize(-5))
             End Using
-        Finally
-            Thread.CurrentThread.CurrentCulture = culture
-        End Try
+        End Sub)
     End Sub
 
     <Fact>

@@ -118,6 +118,21 @@ Friend Module TestEnv
         timer.Dispose()
     End Sub
 
+    ''' <summary>Runs action with name as the thread's culture and UI culture.</summary>
+    Friend Sub InCulture(ByVal name As String, ByVal action As Action)
+        Dim thread As Threading.Thread = Threading.Thread.CurrentThread
+        Dim culture As Globalization.CultureInfo = thread.CurrentCulture
+        Dim uiCulture As Globalization.CultureInfo = thread.CurrentUICulture
+        thread.CurrentCulture = New Globalization.CultureInfo(name)
+        thread.CurrentUICulture = thread.CurrentCulture
+        Try
+            action()
+        Finally
+            thread.CurrentCulture = culture
+            thread.CurrentUICulture = uiCulture
+        End Try
+    End Sub
+
     Friend Function OpenForm(Of T As Form)() As T
         Application.DoEvents()
         Return Application.OpenForms.OfType(Of T).Last()

@@ -1,6 +1,4 @@
-Imports System.Globalization
 Imports System.IO
-Imports System.Threading
 
 Public Class UtilizationTests
 
@@ -14,9 +12,7 @@ Public Class UtilizationTests
 
     <Fact>
     Public Sub UnderAGermanCultureShowsCpuDataRamAndPageFile()
-        Dim culture As CultureInfo = Thread.CurrentThread.CurrentUICulture
-        Thread.CurrentThread.CurrentUICulture = New CultureInfo("de-DE")
-        Try
+        InCulture("de-DE", Sub()
             Using f As MainForm = ShowMainForm()
                 ShowTab(f, f.tbUtilization)
                 Dim cpuinfo As String() = File.ReadAllLines("/proc/cpuinfo")
@@ -33,24 +29,18 @@ Public Class UtilizationTests
                 Assert.StartsWith("Page File Status", f.llRAMStatus.Text)
                 Assert.NotNull(f.PictureBoxPageFileStatus.Image)
             End Using
-        Finally
-            Thread.CurrentThread.CurrentUICulture = culture
-        End Try
+        End Sub)
     End Sub
 
     <Fact>
     Public Sub UnderAnotherCultureSaysItNeedsAGermanSystem()
-        Dim culture As CultureInfo = Thread.CurrentThread.CurrentUICulture
-        Thread.CurrentThread.CurrentUICulture = New CultureInfo("en-US")
-        Try
+        InCulture("en-US", Sub()
             Using f As MainForm = ShowMainForm()
                 ShowTab(f, f.tbUtilization)
                 Assert.Contains("nur bei deutschen Betriebssystemen", f.llRAMStatus.Text)
                 Assert.Equal("---", f.lbTotalPhysRAM.Text)
             End Using
-        Finally
-            Thread.CurrentThread.CurrentUICulture = culture
-        End Try
+        End Sub)
     End Sub
 
 End Class
