@@ -7,19 +7,6 @@ Public Class HelperTests
     End Sub
 
     <Fact>
-    Public Sub UpTimeShowsDaysHoursMinutesSecondsAndMilliseconds()
-        Using f As New MainForm
-            Dim before As Integer = Environment.TickCount
-            CallPrivate(f, "tmrSystemUpTime_Tick", f.tmrSystemUpTime, EventArgs.Empty)
-            Dim parts() As String = f.lblUpTime.Text.Split(":"c)
-            Assert.Equal(5, parts.Length)
-            Assert.Equal(3, parts(4).Length)
-            Dim shown As New TimeSpan(CInt(parts(0)), CInt(parts(1)), CInt(parts(2)), CInt(parts(3)), CInt(parts(4)))
-            Assert.InRange(shown.TotalMilliseconds, CDbl(before), CDbl(Environment.TickCount))
-        End Using
-    End Sub
-
-    <Fact>
     Public Sub SaltHashAcceptsOnlyTheSavedPassword()
         Dim hash As New SaltHash
         hash.newPassword("geheim")

@@ -36,6 +36,14 @@ Public Class PrefetchTests
             f.cbSuperfetch.Checked = False
             CallPrivate(f, "cbSuperfetch_Click", f.cbSuperfetch, EventArgs.Empty)
             Assert.Equal(0, Registry.GetValue(MemoryKey & "\PrefetchParameters", "EnableSuperfetch", Nothing))
+
+            ' The help link hands the help file to the browser.
+            Dim browser As String = RecordingProgram("iexplore.exe")
+            CallPrivate(f, "LinkLabel1_LinkClicked", f.LinkLabel1, Nothing)
+            ' Mono splits the arguments as a shell does, so the backslashes do not arrive.
+            Dim page As String = RecordedArguments(browser)
+            Assert.StartsWith(SMGRpro.My.Application.Info.DirectoryPath, page)
+            Assert.EndsWith("prefetcher.mht", page)
         End Using
     End Sub
 

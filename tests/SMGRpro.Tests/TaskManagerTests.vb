@@ -36,6 +36,10 @@ Public Class TaskManagerTests
             Assert.Equal("/usr/bin/sleep", f.llParentFolder.Text)
             Assert.NotNull(f.PictureBox1.Image)
             Assert.Equal(child.Id, CType(f.PGProcesses.SelectedObject, Process).Id)
+            ' The folder link hands the program's folder to explorer.
+            Dim explorer As String = RecordingProgram("explorer.exe")
+            CallPrivate(f, "llParentFolder_LinkClicked", f.llParentFolder, Nothing)
+            Assert.Equal("/usr/bin", RecordedArguments(explorer))
 
             CallPrivate(f, "ColumnClick", f.lvTasks, New ColumnClickEventArgs(0))
             Dim names As List(Of String) = f.lvTasks.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToList

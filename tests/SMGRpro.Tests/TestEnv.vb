@@ -133,6 +133,31 @@ Friend Module TestEnv
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Puts a program named name on the PATH that records its arguments, and returns the file
+    ''' it records them in.
+    ''' </summary>
+    Friend Function RecordingProgram(ByVal name As String) As String
+        Dim folder As String = Path.Combine(Root, "bin")
+        Directory.CreateDirectory(folder)
+        Dim log As String = Path.Combine(folder, name & ".args")
+        File.Delete(log)
+        File.WriteAllText(Path.Combine(folder, name), "#!/bin/sh" & vbLf & "printf '%s\n' ""$*"" > """ & log & """" & vbLf)
+        Process.Start("chmod", "+x """ & Path.Combine(folder, name) & """").WaitForExit()
+        If Not Environment.GetEnvironmentVariable("PATH").StartsWith(folder) Then Environment.SetEnvironmentVariable("PATH", folder & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Return log
+    End Function
+
+    ''' <summary>What a recording program was started with, once it has run.</summary>
+    Friend Function RecordedArguments(ByVal log As String) As String
+        Dim until As DateTime = DateTime.Now.AddSeconds(5)
+        While Not File.Exists(log) AndAlso DateTime.Now < until
+            Threading.Thread.Sleep(50)
+        End While
+        Threading.Thread.Sleep(50)
+        Return File.ReadAllText(log).TrimEnd
+    End Function
+
     Friend Function OpenForm(Of T As Form)() As T
         Application.DoEvents()
         Return Application.OpenForms.OfType(Of T).Last()
