@@ -7,7 +7,6 @@ Namespace System.Management
 
     Public Enum ManagementStatus
         Failed = &H80041001
-        NotFound = &H80041002
         AccessDenied = &H80041003
         InvalidNamespace = &H8004100E
         InvalidClass = &H80041010

@@ -9,23 +9,14 @@ Namespace System.ServiceProcess
 
     Public Enum ServiceControllerStatus
         Stopped = 1
-        StartPending = 2
-        StopPending = 3
         Running = 4
-        ContinuePending = 5
-        PausePending = 6
         Paused = 7
     End Enum
 
     <Flags>
     Public Enum ServiceType
-        KernelDriver = 1
-        FileSystemDriver = 2
-        Adapter = 4
-        RecognizerDriver = 8
         Win32OwnProcess = 16
         Win32ShareProcess = 32
-        InteractiveProcess = 256
     End Enum
 
     ''' <summary>The store: services.txt beside the program, read and written whole.</summary>
