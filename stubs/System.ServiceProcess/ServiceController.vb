@@ -115,9 +115,10 @@ Namespace System.ServiceProcess
         ' Each control reads the service's present state from the store, checks that it accepts the
         ' control there and writes the new status. The cached Status stays until Refresh.
         Private Sub Control(ByVal action As String, ByVal from As ServiceControllerStatus(), ByVal accepted As String, ByVal result As ServiceControllerStatus)
-            Dim now As String() = ServiceStore.Find(ServiceStore.Read(), name)
-            Dim status As ServiceControllerStatus = CType([Enum].Parse(GetType(ServiceControllerStatus), now(3)), ServiceControllerStatus)
-            If Not from.Contains(status) OrElse (accepted <> "" AndAlso Not now(5).Split(","c).Contains(accepted)) OrElse (accepted = "" AndAlso now(4) = "Disabled") Then
+            Dim present As New ServiceController(ServiceStore.Find(ServiceStore.Read(), name))
+            ' Start needs no accepted control, but a disabled service does not start.
+            Dim allowed As Boolean = If(accepted = "", present.fields(4) <> "Disabled", present.Accepts(accepted))
+            If Not from.Contains(present.Status) OrElse Not allowed Then
                 Throw New InvalidOperationException("Cannot " & action & " " & name & " service on computer '.'.")
             End If
             ServiceStore.Change(name, 3, result.ToString)
