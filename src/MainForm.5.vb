@@ -24,7 +24,7 @@ Partial Public Class MainForm
         f_XML.Close()
 
         Dim ds As DataSet = New DataSet()
-        ds.ReadXml("SPLM.xml")
+        ds.ReadXml("SPLM.xml", XmlReadMode.InferTypedSchema)
 
         ' Clearing the data source first drops the previously generated columns, so the new
         ' table's columns are generated afresh.
@@ -46,7 +46,7 @@ Partial Public Class MainForm
         f_XML2.Close()
 
         Dim ds2 As DataSet = New DataSet()
-        ds2.ReadXml("SPCU.xml")
+        ds2.ReadXml("SPCU.xml", XmlReadMode.InferTypedSchema)
 
         dgvCU.DataSource = Nothing
         dgvCU.Update()

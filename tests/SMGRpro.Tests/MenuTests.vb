@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Reflection
 Imports Microsoft.Win32
 
 Public Class MenuTests
@@ -57,6 +58,8 @@ Public Class MenuTests
             Dim store As String = AnswerMessageBoxes(DialogResult.OK, Sub() f.StoreToolStripMenuItem.PerformClick()).Single
             Assert.Equal(Application.CommonAppDataPath, store)
             Assert.True(Directory.Exists(store))
+            ' The folder ends in the product version, which holds no commit id.
+            Assert.Equal("1.0.0.0", GetType(MainForm).Assembly.GetCustomAttribute(Of AssemblyInformationalVersionAttribute).InformationalVersion)
             Dim versions As String = AnswerMessageBoxes(DialogResult.OK, Sub() f.VersionsInfoToolStripMenuItem.PerformClick()).Single
             Assert.Equal("Current Version: " & SMGRpro.My.Application.Info.Version.ToString, versions)
         End Using

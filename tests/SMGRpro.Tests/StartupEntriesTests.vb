@@ -6,8 +6,8 @@ Public Class StartupEntriesTests
         Init()
     End Sub
 
-    Private Shared Function Grid(ByVal dgv As DataGridView) As Dictionary(Of String, String)
-        Return dgv.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).ToDictionary(Function(r) CStr(r.Cells(0).Value), Function(r) CStr(r.Cells(1).Value))
+    Private Shared Function Grid(ByVal dgv As DataGridView) As Dictionary(Of String, Boolean)
+        Return dgv.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).ToDictionary(Function(r) CStr(r.Cells(0).Value), Function(r) CBool(r.Cells(1).Value))
     End Function
 
     <Fact>
@@ -15,7 +15,7 @@ Public Class StartupEntriesTests
         SetRun(Registry.LocalMachine, "Tray", "C:\Tray\tray.exe -min", "Printer", "rundll32 printui.dll,Start", "Old", "rem C:\Old\old.exe")
         Using f As MainForm = ShowMainForm()
             ShowTab(f, f.TabPage1)
-            Assert.Equal(New Dictionary(Of String, String) From {{"Tray", "true"}, {"Printer", "true"}, {"Old", "false"}}, Grid(f.dgvLM))
+            Assert.Equal(New Dictionary(Of String, Boolean) From {{"Tray", True}, {"Printer", True}, {"Old", False}}, Grid(f.dgvLM))
             Assert.True(f.btnDisableLM.Enabled)
             Assert.True(f.btnRestoreLM.Enabled)
 
@@ -23,25 +23,23 @@ Public Class StartupEntriesTests
             Assert.Equal("rem C:\Tray\tray.exe -min", RunValue(Registry.LocalMachine, "Tray"))
             ' An entry already disabled gets no second prefix.
             Assert.Equal("rem C:\Old\old.exe", RunValue(Registry.LocalMachine, "Old"))
-            Assert.All(Grid(f.dgvLM).Values, Sub(active) Assert.Equal("false", active))
+            Assert.All(Grid(f.dgvLM).Values, Sub(active) Assert.False(active))
             Assert.False(f.btnDisableLM.Enabled)
             Assert.True(f.btnRestoreLM.Enabled)
 
             f.btnRestoreLM.PerformClick()
             Assert.Equal("C:\Tray\tray.exe -min", RunValue(Registry.LocalMachine, "Tray"))
             Assert.Equal("C:\Old\old.exe", RunValue(Registry.LocalMachine, "Old"))
-            Assert.All(Grid(f.dgvLM).Values, Sub(active) Assert.Equal("true", active))
+            Assert.All(Grid(f.dgvLM).Values, Sub(active) Assert.True(active))
             Assert.True(f.btnDisableLM.Enabled)
             Assert.False(f.btnRestoreLM.Enabled)
 
             ' The check box of one entry: cleared disables it, set enables it again.
             Dim row As Integer = f.dgvLM.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "Printer").Index
-            f.dgvLM.Rows(row).Cells(1).Value = "false"
-            CallPrivate(f, "dgvlm_CellContentClick", f.dgvLM, New DataGridViewCellEventArgs(1, row))
+            ClickCell(f.dgvLM, row, 1)
             Assert.Equal("rem rundll32 printui.dll,Start", RunValue(Registry.LocalMachine, "Printer"))
             Assert.True(f.btnRestoreLM.Enabled)
-            f.dgvLM.Rows(row).Cells(1).Value = "true"
-            CallPrivate(f, "dgvlm_CellContentClick", f.dgvLM, New DataGridViewCellEventArgs(1, row))
+            ClickCell(f.dgvLM, row, 1)
             Assert.Equal("rundll32 printui.dll,Start", RunValue(Registry.LocalMachine, "Printer"))
             Assert.False(f.btnRestoreLM.Enabled)
         End Using
@@ -52,22 +50,20 @@ Public Class StartupEntriesTests
         SetRun(Registry.CurrentUser, "Notes", "C:\Notes\notes.exe", "Backup", "rem C:\Tools\backup.vbs")
         Using f As MainForm = ShowMainForm()
             ShowTab(f, f.TabPage2)
-            Assert.Equal(New Dictionary(Of String, String) From {{"Notes", "true"}, {"Backup", "false"}}, Grid(f.dgvCU))
+            Assert.Equal(New Dictionary(Of String, Boolean) From {{"Notes", True}, {"Backup", False}}, Grid(f.dgvCU))
 
             f.btnDisableCU.PerformClick()
             Assert.Equal("rem C:\Notes\notes.exe", RunValue(Registry.CurrentUser, "Notes"))
             Assert.False(f.btnDisableCU.Enabled)
             f.btnRestoreCU.PerformClick()
             Assert.Equal("C:\Tools\backup.vbs", RunValue(Registry.CurrentUser, "Backup"))
-            Assert.Equal(New Dictionary(Of String, String) From {{"Notes", "true"}, {"Backup", "true"}}, Grid(f.dgvCU))
+            Assert.Equal(New Dictionary(Of String, Boolean) From {{"Notes", True}, {"Backup", True}}, Grid(f.dgvCU))
             Assert.False(f.btnRestoreCU.Enabled)
 
             Dim row As Integer = f.dgvCU.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "Notes").Index
-            f.dgvCU.Rows(row).Cells(1).Value = "false"
-            CallPrivate(f, "dgvcu_CellContentClick", f.dgvCU, New DataGridViewCellEventArgs(1, row))
+            ClickCell(f.dgvCU, row, 1)
             Assert.Equal("rem C:\Notes\notes.exe", RunValue(Registry.CurrentUser, "Notes"))
-            f.dgvCU.Rows(row).Cells(1).Value = "true"
-            CallPrivate(f, "dgvcu_CellContentClick", f.dgvCU, New DataGridViewCellEventArgs(1, row))
+            ClickCell(f.dgvCU, row, 1)
             Assert.Equal("C:\Notes\notes.exe", RunValue(Registry.CurrentUser, "Notes"))
         End Using
     End Sub
@@ -94,17 +90,16 @@ Public Class StartupEntriesTests
         SetRun(Registry.LocalMachine, "Exe", "C:\A\a.EXE", "Script", "wscript C:\A\b.vbs", "Dll", "RUNDLL32 x.dll,Go", "Batch", "C:\A\c.bat", "Upper", "REM C:\A\d.exe")
         Using f As MainForm = ShowMainForm()
             ShowTab(f, f.TabPage1)
-            Assert.Equal(New Dictionary(Of String, String) From {{"Exe", "true"}, {"Script", "true"}, {"Dll", "true"}, {"Batch", "false"}, {"Upper", "false"}}, Grid(f.dgvLM))
+            Assert.Equal(New Dictionary(Of String, Boolean) From {{"Exe", True}, {"Script", True}, {"Dll", True}, {"Batch", False}, {"Upper", False}}, Grid(f.dgvLM))
             ' Reading ignores the case of "rem", restoring all does not.
             Assert.True(f.btnRestoreLM.Enabled)
             f.btnRestoreLM.PerformClick()
             Assert.Equal("REM C:\A\d.exe", RunValue(Registry.LocalMachine, "Upper"))
             ' A value missing from the registry is not written when its box is switched.
-            Dim row As Integer = f.dgvLM.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "Batch").Index
-            SetRun(Registry.LocalMachine, "Exe", "C:\A\a.EXE")
-            f.dgvLM.Rows(row).Cells(1).Value = "false"
-            CallPrivate(f, "dgvlm_CellContentClick", f.dgvLM, New DataGridViewCellEventArgs(1, row))
-            Assert.Null(RunValue(Registry.LocalMachine, "Batch"))
+            Dim row As Integer = f.dgvLM.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "Exe").Index
+            SetRun(Registry.LocalMachine, "Batch", "C:\A\c.bat")
+            ClickCell(f.dgvLM, row, 1)
+            Assert.Null(RunValue(Registry.LocalMachine, "Exe"))
         End Using
     End Sub
 

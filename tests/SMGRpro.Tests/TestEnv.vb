@@ -83,6 +83,16 @@ Friend Module TestEnv
         Application.DoEvents()
     End Sub
 
+    ''' <summary>Sends the grid the messages of a left click in the middle of a shown cell.</summary>
+    Friend Sub ClickCell(ByVal grid As DataGridView, ByVal row As Integer, ByVal column As Integer)
+        Dim bounds As Rectangle = grid.GetCellDisplayRectangle(column, row, False)
+        Dim point As New IntPtr((bounds.Y + bounds.Height \ 2) << 16 Or (bounds.X + bounds.Width \ 2))
+        ' WM_LBUTTONDOWN with MK_LBUTTON, then WM_LBUTTONUP.
+        CallPrivate(grid, "WndProc", Message.Create(grid.Handle, &H201, New IntPtr(1), point))
+        CallPrivate(grid, "WndProc", Message.Create(grid.Handle, &H202, IntPtr.Zero, point))
+        Application.DoEvents()
+    End Sub
+
     ''' <summary>
     ''' Runs action, answers each message box it shows with result and returns their texts.
     ''' </summary>
