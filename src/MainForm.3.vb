@@ -2243,7 +2243,7 @@ Partial Public Class MainForm
         '
         Me.LinkLabel1.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.LinkLabel1.AutoSize = True
-        Me.LinkLabel1.Location = New System.Drawing.Point(8, -190)
+        Me.LinkLabel1.Location = New System.Drawing.Point(8, 523)
         Me.LinkLabel1.Name = "LinkLabel1"
         Me.LinkLabel1.Size = New System.Drawing.Size(130, 13)
         Me.LinkLabel1.TabIndex = 32

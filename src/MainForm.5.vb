@@ -32,9 +32,12 @@ Partial Public Class MainForm
         dgvLM.Update()
 
         dgvLM.AutoGenerateColumns = True
-        dgvLM.DataSource = ds.Tables(0)
-        ' Index 2 is auto-sized, so the table must have at least three columns.
-        dgvLM.AutoResizeColumn(2)
+        ' An empty list reads as a DataSet without tables, and the grid then stays empty.
+        If ds.Tables.Count > 0 Then
+            dgvLM.DataSource = ds.Tables(0)
+            ' Index 2 is auto-sized, so the table must have at least three columns.
+            dgvLM.AutoResizeColumn(2)
+        End If
         dgvLM.Update()
 
 
@@ -53,8 +56,10 @@ Partial Public Class MainForm
 
         dgvCU.AutoGenerateColumns = True
 
-        dgvCU.DataSource = ds2.Tables(0)
-        dgvCU.AutoResizeColumn(2)
+        If ds2.Tables.Count > 0 Then
+            dgvCU.DataSource = ds2.Tables(0)
+            dgvCU.AutoResizeColumn(2)
+        End If
         dgvCU.Update()
 
 
@@ -65,14 +70,15 @@ Partial Public Class MainForm
     Private Sub AddCurrentKeyLM(ByVal name As String, ByVal path As String)
         Try
             ' This local shadows the form field regKeyLM, which is left unchanged. Any
-            ' failure, including missing write access to HKLM, is discarded here, so callers
-            ' cannot tell whether the value was written.
+            ' failure, including missing write access to HKLM, goes on to the caller, which
+            ' shows it and does not restart.
             Dim regKeyLM As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
             ' An existing value with the same name is overwritten. An empty name writes the
             ' key's default value.
             regKeyLM.SetValue(name, path)
             regKeyLM.Close()
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 
@@ -127,9 +133,12 @@ Partial Public Class MainForm
                 ' the row now highlighted.
                 RemoveCurrentKeyLM(RLM)
 
+                ' As after adding, the new instance rebuilds the grids and End stops this one.
                 Dim pr As New Process
                 pr.StartInfo.FileName = My.Application.Info.AssemblyName
                 pr.Start()
+
+                End
 
             End If
         Catch ex As Exception
@@ -222,7 +231,7 @@ Partial Public Class MainForm
 
                         regShell.SetValue(DName, "rem " & value)
                     End If
-                    RLM = value
+                    RLM = DName
                     regShell.Close()
 
                     btnRestoreLM.Enabled = checkRegistryLocalMachine(True)
@@ -257,6 +266,8 @@ Partial Public Class MainForm
                 pr.StartInfo.FileName = My.Application.Info.AssemblyName
                 pr.Start()
 
+                End
+
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -267,12 +278,13 @@ Partial Public Class MainForm
     'add a regkey on currentuser
     Private Sub AddCurrentKeyCU(ByVal name As String, ByVal path As String)
         Try
-            ' As for all users, this local is separate from the form field, and failures are
-            ' discarded without notice.
+            ' As for all users, this local is separate from the form field, and failures go
+            ' on to the caller.
             Dim regKeyUser As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
             regKeyUser.SetValue(name, path)
             regKeyUser.Close()
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 
@@ -432,6 +444,7 @@ Partial Public Class MainForm
             fUpdatingUI = True
             'clear listview
             lvServices.Items.Clear()
+            ListViewStarttype.Items.Clear()
 
             'Collection service routine
             If Not mcolSvcs Is Nothing Then mcolSvcs = New Collection

@@ -73,10 +73,11 @@ Partial Public Class MainForm
 
         Try
             ' SelectedIndexChanged also fires when the selection is cleared. SelectedItems(0) then
-            ' throws, the empty Catch swallows it, and selservice keeps the last selected service.
+            ' throws, and the Catch clears selservice so that no start type is changed.
             selservice = ListViewStarttype.SelectedItems(0).Text
             lbServiceName.Text = ListViewStarttype.SelectedItems(0).SubItems(1).Text
         Catch ex As Exception
+            selservice = Nothing
         End Try
     End Sub
 #End Region
@@ -416,7 +417,7 @@ Partial Public Class MainForm
 
                         Case Is = 10
                             'Windows 98
-                            If Environment.OSVersion.Version.Revision.ToString() = "2222A" Then
+                            If Environment.OSVersion.Version.Build = 2222 Then
                                 Return "Windows 98 Second Edition"
                             Else
                                 Return "Windows 98"
@@ -461,6 +462,8 @@ Partial Public Class MainForm
                                 Return "Windows Vista™"
                             ElseIf (out.ToLower.Contains("server")) Then
                                 Return "Windows Server 2003"
+                            Else
+                                Return out
                             End If
                         ' This covers every NT major version other than 3 to 6, including later
                         ' versions, in spite of the text it returns.
@@ -476,9 +479,8 @@ Partial Public Class MainForm
             Return "Error"
         End Try
 
-        ' This is reached only when an inner Select has no matching case, such as NT 6 with a
-        ' ProductName that names neither Vista nor a server, or a Win9x minor version other than
-        ' 0, 10 or 90.
+        ' This is reached only when an inner Select has no matching case, such as a Win9x minor
+        ' version other than 0, 10 or 90.
         Return "OK"
     End Function
 

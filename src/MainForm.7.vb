@@ -27,8 +27,8 @@ Partial Public Class MainForm
             ' Catch then leaves the checkbox as it was.
             dpe = readKernel()
             Me.Cursor = Cursors.AppStarting
-            ' Setting CheckState here raises CheckedChanged on cbDisablePagingExecutive. That
-            ' handler writes the registry and calls this method again.
+            ' Setting CheckState here writes nothing: the handler of cbDisablePagingExecutive
+            ' runs on a user click only.
             If dpe = 0 Then
                 cbDisablePagingExecutive.CheckState = CheckState.Unchecked
             Else
@@ -169,10 +169,10 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' This handles CheckedChanged, so it also runs when ReadItStartUpManager sets the state from
-    ''' code. Each run writes both values and reloads again.
+    ''' Like cbPrefetch_Click, this handles Click, so ReadItStartUpManager setting the state from
+    ''' code writes nothing.
     ''' </summary>
-    Private Sub cbDisablePagingExecutive_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbDisablePagingExecutive.CheckedChanged
+    Private Sub cbDisablePagingExecutive_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbDisablePagingExecutive.Click
         'Setting DisablePagingExecutive
         If cbDisablePagingExecutive.CheckState = CheckState.Checked Then
             writeKernelFalse()
@@ -508,6 +508,8 @@ Partial Public Class MainForm
                     ImageList1.Images.Add(actIcon)
                     ' The image was just appended, so Count - 1 is its index.
                     lvi.ImageIndex = ImageList1.Images.Count - 1
+                    ' The list keeps its own copy of the image.
+                    actIcon.Dispose()
                     actIcon = Nothing
                 Catch ex As Exception
                 End Try

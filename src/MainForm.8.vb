@@ -67,8 +67,7 @@ Partial Public Class MainForm
     End Function
 
     ''' <summary>
-    ''' The result is always True, whether Kill succeeded or not, so callers cannot use it to detect
-    ''' failure.
+    ''' The result is False, after the error is shown, when the process could not be killed.
     ''' </summary>
     Public Function EndProcess(ByVal iProcID As Integer) As Boolean
         Dim selectedProc As Process = Nothing
@@ -77,13 +76,16 @@ Partial Public Class MainForm
             selectedProc.Kill()
         Catch ex As Exception
             ' If Kill throws, the process is looked up again and Close only releases this
-            ' component's handle; it does not stop the process.
+            ' component's handle; it does not stop the process. Kill's error is shown, or the
+            ' lookup's when the process is gone.
             Try
                 selectedProc = Process.GetProcessById(iProcID)
                 selectedProc.Close()
+                MsgBox(ex.Message)
             Catch ex2 As Exception
                 MsgBox(ex2.Message)
             End Try
+            Return False
         Finally
             selectedProc = Nothing
         End Try
@@ -103,10 +105,9 @@ Partial Public Class MainForm
             Dim reallyDoIt As Integer
             ' Button2 (No) is the default so that pressing Enter does not end the process.
             reallyDoIt = MessageBox.Show("Are you sure to kill " + P2KillName + "?", "Are you sure to ", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
-            If reallyDoIt = vbYes Then
-                EndProcess(P2Kill)
-                ' The row is removed regardless of the outcome, because EndProcess reports True in
-                ' every case. With no selection, SelectedItems(0) throws and the error is shown.
+            ' The row is removed only when EndProcess reports the process killed. With no
+            ' selection, SelectedItems(0) throws and the error is shown.
+            If reallyDoIt = vbYes AndAlso EndProcess(P2Kill) Then
                 lvTasks.SelectedItems(0).Remove()
                 MessageBox.Show(P2KillName + " killed", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
@@ -273,7 +274,7 @@ Partial Public Class MainForm
                             For sizeCounter = 0 To subItemCount
                                 Try
                                     If listViewItem.SubItems(sizeCounter).Text = "" Then
-                                        listViewItem.SubItems(sizeCounter).Text = ""
+                                        sb.Append(";")
                                     Else
                                         sb.Append(listViewItem.SubItems(sizeCounter).Text & ";")
                                     End If
@@ -446,9 +447,8 @@ Partial Public Class MainForm
         AnalyzePageFileSize()
     End Sub
     ''' <summary>
-    ''' Only three ranges update the display. A page file larger than physical memory but below 1.5
-    ''' times it leaves the previous status unchanged, e.g. 8 GB RAM with a 10 GB page file (10 &lt;
-    ''' 12).
+    ''' Three ranges: below physical memory, below 1.5 times it (e.g. 8 GB RAM with a 10 GB page
+    ''' file, 10 &lt; 12), and from 1.5 times it on.
     ''' </summary>
     Private Sub AnalyzePageFileSize()
         Try
@@ -456,7 +456,7 @@ Partial Public Class MainForm
                 llRAMStatus.ForeColor = Color.Red
                 llRAMStatus.Text = "Page File Status: Microsoft strongly recomments that you page file should be 1.5 * the size of your physical memory - or higher. Please increase the size of your page file."
                 PictureBoxPageFileStatus.Image = My.Resources.Exclamation
-            ElseIf _TotalPageFileSize = _TotalPhysicalMemory Then
+            ElseIf _TotalPageFileSize < CULng(1.5 * _TotalPhysicalMemory) Then
                 llRAMStatus.ForeColor = Color.Salmon
                 llRAMStatus.Text = "Page File Status: Microsoft strongly recomments that you page file should be 1.5 * the size of your physical memory - or higher. Please increase the size of your page file."
                 PictureBoxPageFileStatus.Image = My.Resources.Warning

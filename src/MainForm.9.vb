@@ -206,21 +206,6 @@ Partial Public Class MainForm
         End Try
 
         Try
-            ' These two lines run before GlobalMemoryStatusEx refills the structure below, so they
-            ' show the figures from the previous call. On the first call they show whatever the
-            ' structure held before.
-            pbUsedRAM.Maximum = CInt(_Native.memoryInfo.ullTotalPhys)
-        Catch ex As Exception
-
-        End Try
-
-        Try
-            lbTotalPhysRAM.Text = MakeNiceSize(CLng(_Native.memoryInfo.ullTotalPhys))
-        Catch ex As Exception
-
-        End Try
-
-        Try
             ' GlobalMemoryStatusEx needs dwLength set to the structure size before the call, so
             ' this step must stay ahead of it.
             _Native.memoryInfo.dwLength = Marshal.SizeOf(_Native.memoryInfo)
@@ -230,6 +215,20 @@ Partial Public Class MainForm
         Try
             NativeProperties.GlobalMemoryStatusEx(_Native.memoryInfo)
         Catch ex As Exception
+        End Try
+
+        Try
+            ' These two lines follow GlobalMemoryStatusEx, so they show the figures just read. The
+            ' bar counts KB, as the page file bar does, so that it fits in an Integer.
+            pbUsedRAM.Maximum = CInt(_Native.memoryInfo.ullTotalPhys / 1024)
+        Catch ex As Exception
+
+        End Try
+
+        Try
+            lbTotalPhysRAM.Text = MakeNiceSize(CLng(_Native.memoryInfo.ullTotalPhys))
+        Catch ex As Exception
+
         End Try
 
         'Physical Memory
@@ -415,13 +414,12 @@ Partial Public Class MainForm
         End Try
 
         Try
-            ' CInt throws above 2,147,483,647 bytes, which is about 2 GB. The catch then leaves
-            ' Maximum and Value as they were.
-            pbUsedRAM.Maximum = CInt(_TotalPhysicalMemory)
+            ' In KB, as in GetMemoryInfo: bytes would overflow CInt above about 2 GB.
+            pbUsedRAM.Maximum = CInt(_TotalPhysicalMemory / 1024)
         Catch ex As Exception
         End Try
         Try
-            pbUsedRAM.Value = CInt(_UsedRAM)
+            pbUsedRAM.Value = CInt(_UsedRAM / 1024)
         Catch ex As Exception
         End Try
         Try

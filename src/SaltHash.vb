@@ -18,13 +18,16 @@ Public Class SaltHash
         Dim ourHash() As Byte
         Try
 
-            descryptInfo = New Security.Cryptography.Rfc2898DeriveBytes(pw, mySalt, iterationCounts)
-            ourHash = descryptInfo.GetBytes(32)
+            ' Each password gets a random salt of its own, saved in front of its hash.
+            Dim salt(mySalt.Length - 1) As Byte
+            RandomNumberGenerator.Create().GetBytes(salt)
+            descryptInfo = New Security.Cryptography.Rfc2898DeriveBytes(pw, salt, iterationCounts)
+            ourHash = salt.Concat(descryptInfo.GetBytes(32)).ToArray
 
-            Dim fout As New FileStream(mySaltHashFile, FileMode.Create)
-            Dim f As New BinaryFormatter()
-            f.Serialize(fout, ourHash)
-            fout.Close()
+            Using fout As New FileStream(mySaltHashFile, FileMode.Create)
+                Dim f As New BinaryFormatter()
+                f.Serialize(fout, ourHash)
+            End Using
 
         Catch ae As ArgumentException
             MsgBox(ae.Message)
@@ -39,14 +42,16 @@ Public Class SaltHash
         Dim result As Integer
 
         Try
-            descryptInfo = New Security.Cryptography.Rfc2898DeriveBytes(pw, mySalt, iterationCounts)
-            ourHash = descryptInfo.GetBytes(32)
+            Using fin As New FileStream(mySaltHashFile, FileMode.Open)
+                Dim f As New BinaryFormatter()
+                f.Binder = New ByteArrayBinder()
+                myHash = f.Deserialize(fin)
+            End Using
 
-            Dim fin As New FileStream(mySaltHashFile, FileMode.Open)
-            Dim f As New BinaryFormatter()
-            f.Binder = New ByteArrayBinder()
-            myHash = f.Deserialize(fin)
-            fin.Close()
+            ' The salt stands in front of the 32 hash bytes; a hash saved alone was made with mySalt.
+            Dim salt() As Byte = myHash.Take(myHash.Length - 32).ToArray
+            descryptInfo = New Security.Cryptography.Rfc2898DeriveBytes(pw, If(salt.Length = 0, mySalt, salt), iterationCounts)
+            ourHash = salt.Concat(descryptInfo.GetBytes(32)).ToArray
 
             result = String.Compare(ByteArrayToString(myHash), ByteArrayToString(ourHash))
             If result <> 0 Then

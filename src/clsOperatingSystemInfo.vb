@@ -37,7 +37,7 @@ Public Class clsOperatingSystemInfo
                                 Case 0
                                     strOsName = "Windows Vista"
                                 Case 1
-                                    strOsName = "Windows Server 2008"
+                                    strOsName = "Windows 7"
                                 Case Else
                                     strOsName = ""
                             End Select

@@ -9,18 +9,18 @@ Public Class clsSaveAndReadFromHDD
     Public Function GetFileAsObject(ByVal FileName As String) _
                 As Object
         Dim fmtr As IFormatter = New BinaryFormatter
-        Dim O As Stream = New FileStream(FileName, FileMode.Open, _
+        Using O As Stream = New FileStream(FileName, FileMode.Open, _
                     FileAccess.Read, FileShare.Read)
-        GetFileAsObject = fmtr.Deserialize(O)
-        O.Close()
+            GetFileAsObject = fmtr.Deserialize(O)
+        End Using
     End Function
     Public Sub PutObjectAsFile(ByVal obj As Object, _
             ByVal FileName As String)
         Dim fmtr As IFormatter = New BinaryFormatter
-        Dim O As Stream = New FileStream(FileName, FileMode.Create, _
+        Using O As Stream = New FileStream(FileName, FileMode.Create, _
                     FileAccess.Write, FileShare.None)
-        fmtr.Serialize(O, obj)
-        O.Close()
+            fmtr.Serialize(O, obj)
+        End Using
     End Sub
 
 End Class

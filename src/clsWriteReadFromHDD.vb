@@ -7,10 +7,10 @@ Public Class clsWriteReadFromHDD
     Public Function GetFileAsObject(ByVal FileName As String) As Object
 
         Dim fmtr As IFormatter = New BinaryFormatter
-        Dim O As Stream = New FileStream(FileName, FileMode.Open, _
+        Using O As Stream = New FileStream(FileName, FileMode.Open, _
                     FileAccess.Read, FileShare.Read)
-        GetFileAsObject = fmtr.Deserialize(O)
-        O.Close()
+            GetFileAsObject = fmtr.Deserialize(O)
+        End Using
     End Function
 
     Public Sub PutObjectAsFile(ByVal obj As Object, ByVal FileName As String)

@@ -109,8 +109,9 @@ Partial Public Class MainForm
         Try
             Dim dt As DateTime = DateTime.Now
             ' TickCount is milliseconds since system start. For example, 3,600,000 gives a start
-            ' time one hour before now.
-            Dim ts As TimeSpan = New TimeSpan(0, 0, 0, 0, Environment.TickCount)
+            ' time one hour before now. Read unsigned, it counts up to 49.7 days instead of turning
+            ' negative after 24.9.
+            Dim ts As TimeSpan = TimeSpan.FromMilliseconds(Environment.TickCount And &HFFFFFFFFL)
             WindowsStartTime = dt - ts
             Return WindowsStartTime
         Catch ex As Exception

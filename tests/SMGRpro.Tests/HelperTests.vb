@@ -14,6 +14,21 @@ Public Class HelperTests
         Assert.False(hash.checkPassword("Geheim"))
         hash.newPassword("")
         Assert.True(hash.checkPassword(""))
+
+        ' Each save draws a salt of its own, so the same password is stored differently.
+        Dim saved As String = CStr(GetPrivate(hash, "mySaltHashFile"))
+        hash.newPassword("geheim")
+        Dim first() As Byte = File.ReadAllBytes(saved)
+        hash.newPassword("geheim")
+        Assert.NotEqual(first, File.ReadAllBytes(saved))
+        Assert.True(hash.checkPassword("geheim"))
+        ' A hash saved alone, made with the fixed all-zero salt, is still read.
+        Using out As New FileStream(saved, FileMode.Create)
+            Dim formatter As New Runtime.Serialization.Formatters.Binary.BinaryFormatter
+            formatter.Serialize(out, New Security.Cryptography.Rfc2898DeriveBytes("alt", New Byte(12) {}, 2000).GetBytes(32))
+        End Using
+        Assert.True(hash.checkPassword("alt"))
+        Assert.False(hash.checkPassword("geheim"))
     End Sub
 
     <Fact>
@@ -87,8 +102,8 @@ Public Class HelperTests
             Assert.Equal(Color.Salmon, status(8UL, 8UL))
             Assert.Equal(Color.Green, status(12UL, 8UL))
             Assert.EndsWith("Page File has recommend Size", f.llRAMStatus.Text)
-            ' Above physical memory but below 1.5 times it the last status stays.
-            Assert.Equal(Color.Green, status(10UL, 8UL))
+            ' Above physical memory but below 1.5 times it, the page file is still too small.
+            Assert.Equal(Color.Salmon, status(10UL, 8UL))
         End Using
     End Sub
 

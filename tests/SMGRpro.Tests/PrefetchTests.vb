@@ -12,6 +12,7 @@ Public Class PrefetchTests
     <Fact>
     Public Sub TuningValuesAndPrefetchAndSuperfetchSwitches()
         Registry.SetValue(MemoryKey, "LargeSystemCache", 1)
+        Registry.SetValue(MemoryKey, "DisablePagingExecutive", 0)
         Registry.SetValue(MemoryKey & "\PrefetchParameters", "EnablePrefetcher", 3)
         Registry.SetValue(MemoryKey & "\PrefetchParameters", "EnableSuperfetch", 0)
         Registry.SetValue("HKEY_LOCAL_MACHINE\Software\Microsoft\Dfrg\BootOptimizeFunction", "Enable", "N")
@@ -22,6 +23,14 @@ Public Class PrefetchTests
             Assert.True(f.cbOptimizeComplete.Checked)
             Assert.True(f.cbPrefetch.Checked)
             Assert.False(f.cbSuperfetch.Checked)
+
+            ' A reload sets the boxes from the registry and writes nothing back.
+            Registry.SetValue(MemoryKey, "LargeSystemCache", 0)
+            Registry.SetValue(MemoryKey, "DisablePagingExecutive", 1)
+            f.ReadItStartUpManager()
+            Assert.True(f.cbDisablePagingExecutive.Checked)
+            Assert.False(f.cbLargeSystemCache.Checked)
+            Assert.Equal(0, Registry.GetValue(MemoryKey, "LargeSystemCache", Nothing))
 
             f.cbPrefetch.Checked = False
             CallPrivate(f, "cbPrefetch_Click", f.cbPrefetch, EventArgs.Empty)

@@ -12,6 +12,9 @@ Public Class ServiceTests
     Public Sub StopStartPauseAndResumeShowTheNewStatus()
         Using f As MainForm = ShowMainForm()
             ShowTab(f, f.TabPage4)
+            ' Refreshing lists each service once in both service tabs.
+            CallPrivate(f, "LinkLabel2_LinkClicked", f.LinkLabel2, Nothing)
+            Assert.Equal(6, f.ListViewStarttype.Items.Count)
             Assert.Equal({"Print Spooler", "Remote Registry", "Server", "Themes", "Windows Time", "Windows Update"}, f.lvServices.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).OrderBy(Function(n) n))
             Dim spooler As ListViewItem = Row(f.lvServices, "Print Spooler")
             spooler.Selected = True

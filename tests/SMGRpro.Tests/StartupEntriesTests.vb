@@ -38,6 +38,8 @@ Public Class StartupEntriesTests
             Dim row As Integer = f.dgvLM.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "Printer").Index
             ClickCell(f.dgvLM, row, 1)
             Assert.Equal("rem rundll32 printui.dll,Start", RunValue(Registry.LocalMachine, "Printer"))
+            ' The remove button now takes the entry by its name.
+            Assert.Equal("Printer", GetPrivate(f, "RLM"))
             Assert.True(f.btnRestoreLM.Enabled)
             ClickCell(f.dgvLM, row, 1)
             Assert.Equal("rundll32 printui.dll,Start", RunValue(Registry.LocalMachine, "Printer"))
@@ -70,7 +72,6 @@ Public Class StartupEntriesTests
 
     <Fact>
     Public Sub AddAndRemoveAnEntryForAllUsersAndTheCurrentUser()
-        ' The main form's Load needs at least one entry in each Run key.
         SetRun(Registry.LocalMachine, "Keep", "C:\Keep\keep.exe")
         SetRun(Registry.CurrentUser, "Keep", "C:\Keep\keep.exe")
         Using f As New MainForm
@@ -82,6 +83,28 @@ Public Class StartupEntriesTests
             CallPrivate(f, "RemoveCurrentKeyCU", "Mine")
             Assert.Null(RunValue(Registry.LocalMachine, "Added"))
             Assert.Null(RunValue(Registry.CurrentUser, "Mine"))
+
+            ' A value that cannot be written fails the add, so the program does not restart.
+            Registry.LocalMachine.DeleteSubKeyTree(RunKey)
+            Try
+                Assert.ThrowsAny(Of Exception)(Sub() CallPrivate(f, "AddCurrentKeyLM", "Added", "/opt/added/added.exe"))
+            Finally
+                Registry.LocalMachine.CreateSubKey(RunKey).Close()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AnEmptyRunKeyLeavesItsGridEmpty()
+        SetRun(Registry.LocalMachine, "Tray", "C:\Tray\tray.exe")
+        SetRun(Registry.CurrentUser)
+        Using f As MainForm = ShowMainForm()
+            ShowTab(f, f.TabPage1)
+            Assert.Empty(Grid(f.dgvCU))
+            f.btnDisableLM.PerformClick()
+            Assert.Equal("rem C:\Tray\tray.exe", RunValue(Registry.LocalMachine, "Tray"))
+            Assert.Equal(New Dictionary(Of String, Boolean) From {{"Tray", False}}, Grid(f.dgvLM))
+            Assert.Empty(Grid(f.dgvCU))
         End Using
     End Sub
 

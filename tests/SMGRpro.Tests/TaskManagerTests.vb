@@ -67,6 +67,7 @@ Public Class TaskManagerTests
 
     <Fact>
     Public Sub KillTheSelectedProcessOnlyWhenConfirmed()
+        Dim gone As Process = Process.Start("sleep", "300")
         Using f As MainForm = ShowMainForm()
             SelectChild(f)
             Dim texts As List(Of String) = AnswerMessageBoxes(DialogResult.No, Sub() f.KillSelectedProcessToolStripMenuItem.PerformClick())
@@ -77,6 +78,17 @@ Public Class TaskManagerTests
             Assert.Equal({"Are you sure to kill sleep?", "sleep killed"}, texts)
             Assert.True(child.WaitForExit(5000))
             Assert.DoesNotContain(f.lvTasks.Items.Cast(Of ListViewItem), Function(i) i.SubItems(4).Text = child.Id.ToString)
+
+            ' A process that ended meanwhile cannot be killed: the error shows and its row stays.
+            Dim row As ListViewItem = f.lvTasks.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(4).Text = gone.Id.ToString)
+            row.Selected = True
+            Application.DoEvents()
+            gone.Kill()
+            gone.WaitForExit()
+            texts = AnswerMessageBoxes(DialogResult.Yes, Sub() f.KillSelectedProcessToolStripMenuItem.PerformClick())
+            Assert.Equal(2, texts.Count)
+            Assert.Contains(gone.Id.ToString, texts(1))
+            Assert.Contains(row, f.lvTasks.Items.Cast(Of ListViewItem))
         End Using
     End Sub
 

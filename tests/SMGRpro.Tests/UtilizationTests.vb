@@ -24,6 +24,9 @@ Public Class UtilizationTests
                 Assert.EndsWith("Hz", f.LabelCpuSpeed.Text)
 
                 Assert.Equal(f.MakeNiceSize(Meminfo("MemTotal")), f.lbTotalPhysRAM.Text)
+                ' The RAM bar counts KB, which fits in its Integer range where bytes do not.
+                Assert.Equal(CInt(Meminfo("MemTotal") / 1024), f.pbUsedRAM.Maximum)
+                Assert.InRange(f.pbUsedRAM.Value, 1, f.pbUsedRAM.Maximum)
                 Assert.Equal(f.MakeNiceSize(Meminfo("MemTotal") + Meminfo("SwapTotal")), f.lbTotalPageFileRAM.Text)
                 Assert.EndsWith("%", f.lbPercentageUsedRam.Text)
                 Assert.StartsWith("Page File Status", f.llRAMStatus.Text)
