@@ -457,7 +457,7 @@ Partial Public Class MainForm
                 With lvServices.Items.Add(scServices.DisplayName)
                     .SubItems.Add(scServices.Status.ToString)
                     .SubItems.Add(scServices.ServiceType.ToString)
-                    .SubItems.Add(scServices.DependentServices.ToString)
+                    .SubItems.Add(String.Join(", ", scServices.DependentServices.Select(Function(d) d.DisplayName)))
                 End With
 
 

@@ -87,11 +87,12 @@ Partial Public Class MainForm
         Try
             Dim startp As New Process()
             startp.StartInfo.FileName = "iexplore.exe"
-            ' A launch failure, such as a missing browser or help file, is swallowed silently.
+            ' A launch failure, such as a missing browser, is shown.
             startp.StartInfo.Arguments = My.Application.Info.DirectoryPath & "\Helpfiles\prefetcher.mht"
             startp.Start()
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -104,6 +105,7 @@ Partial Public Class MainForm
             ' If the key is missing, OpenSubKey returns Nothing and GetValue throws, which gives
             ' "Error". If only the value is missing, Nothing is returned.
             outvalue = reg.GetValue("Enable")
+            reg.Close()
             Return outvalue
 
         Catch ex As Exception
@@ -117,6 +119,7 @@ Partial Public Class MainForm
             Dim reg As Microsoft.Win32.RegistryKey
             reg = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Dfrg\BootOptimizeFunction", True)
             outvalue = reg.GetValue("OptimizeComplete")
+            reg.Close()
             Return outvalue
 
         Catch ex As Exception
@@ -133,6 +136,7 @@ Partial Public Class MainForm
             ' "N" is stored as a string value, and the Catch returns "Error" when the key is
             ' missing or cannot be written.
             reg.SetValue("Enable", value)
+            reg.Close()
             Return outvalue
 
         Catch ex As Exception
@@ -147,6 +151,7 @@ Partial Public Class MainForm
             Dim value As String = "Y"
             reg = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Dfrg\BootOptimizeFunction", True)
             reg.SetValue("Enable", value)
+            reg.Close()
             Return outvalue
 
         Catch ex As Exception
@@ -163,6 +168,7 @@ Partial Public Class MainForm
             ' The DWORD is converted to a string such as "0" or "1" when it is assigned to
             ' outvalue.
             outvalue = reg.GetValue("LargeSystemCache")
+            reg.Close()
             Return outvalue
 
         Catch ex As Exception
@@ -224,6 +230,7 @@ Partial Public Class MainForm
                 ' the write methods. Without them the function returns "Error".
                 reg = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SYSTEM\CurrentControlSet\Control\Session Manager\Memory Management\PrefetchParameters", True)
                 outvalue = reg.GetValue("EnablePrefetcher")
+                reg.Close()
                 Return outvalue
             End If
 
@@ -254,6 +261,7 @@ Partial Public Class MainForm
             Dim value As Integer = 0
             reg = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SYSTEM\CurrentControlSet\Control\Session Manager\Memory Management\PrefetchParameters", True)
             reg.SetValue("EnablePrefetcher", value)
+            reg.Close()
             Return outvalue
 
         Catch ex As Exception
@@ -297,6 +305,7 @@ Partial Public Class MainForm
                 value = "3"
                 reg.SetValue("EnablePrefetcher", value)
             End If
+            reg.Close()
             Return outvalue
 
         Catch ex As Exception
@@ -326,6 +335,7 @@ Partial Public Class MainForm
             Dim reg As Microsoft.Win32.RegistryKey
             reg = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("System\CurrentControlSet\Control\Session Manager\Memory Management", True)
             outvalue = reg.GetValue("DisablePagingExecutive")
+            reg.Close()
             Return outvalue
 
         Catch ex As Exception
@@ -343,6 +353,7 @@ Partial Public Class MainForm
             Dim value As Integer = 1
             reg = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SYSTEM\CurrentControlSet\Control\Session Manager\Memory Management", True)
             reg.SetValue("DisablePagingExecutive", value)
+            reg.Close()
             Return outvalue
 
         Catch ex As Exception
@@ -357,6 +368,7 @@ Partial Public Class MainForm
             Dim value As Integer = 0
             reg = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SYSTEM\CurrentControlSet\Control\Session Manager\Memory Management", True)
             reg.SetValue("DisablePagingExecutive", value)
+            reg.Close()
             Return outvalue
 
         Catch ex As Exception

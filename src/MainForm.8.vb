@@ -155,6 +155,7 @@ Partial Public Class MainForm
             Dim myProc As Process = Nothing
             Dim m As ProcessModule = Nothing
             Try
+                If selProc IsNot Nothing Then selProc.Dispose()
                 myProc = Process.GetProcessById(P2Kill)
                 For Each m In myProc.Modules
                     ComboBox2.Items.Add("(Module)    " & m.ModuleName)
@@ -201,10 +202,11 @@ Partial Public Class MainForm
             Else
                 Dim icon2 As System.Drawing.Icon = _
                                 System.Drawing.Icon.ExtractAssociatedIcon(P2KillPath)
+                ImageList2.Images.Clear()
                 ImageList2.Images.Add(icon2)
                 Dim bmp As Bitmap = icon2.ToBitmap
-                PictureBox1.Image = System.Drawing.Icon.ExtractAssociatedIcon(P2KillPath).ToBitmap
-                PictureBox2.Image = System.Drawing.Icon.ExtractAssociatedIcon(P2KillPath).ToBitmap
+                PictureBox1.Image = bmp
+                PictureBox2.Image = icon2.ToBitmap
                 icon2 = Nothing
             End If
         Catch ex As Exception
@@ -521,15 +523,15 @@ Partial Public Class MainForm
                     Hertz2 = (hertz / 1000000000)
                     Return FormatNumber(Hertz2, 2) & " GHz"
 
-                Case 1048576 To 1073741823
+                Case 1000000 To 999999999
                     Hertz2 = (hertz / 1000000)
                     Return FormatNumber(Hertz2, 2) & " MHz"
 
-                Case 1024 To 1048575
+                Case 1000 To 999999
                     Hertz2 = (hertz / 1000)
                     Return FormatNumber(Hertz2, 2) & " KHz"
 
-                Case 0 To 1023
+                Case 0 To 999
                     Hertz2 = hertz
                     Return FormatNumber(Hertz2, 0) & " Hz"
 

@@ -15,10 +15,10 @@ Public Class clsWriteReadFromHDD
 
     Public Sub PutObjectAsFile(ByVal obj As Object, ByVal FileName As String)
         Dim fmtr As IFormatter = New BinaryFormatter
-        Dim O As Stream = New FileStream(FileName, FileMode.Create, _
+        Using O As Stream = New FileStream(FileName, FileMode.Create, _
                     FileAccess.Write, FileShare.None)
-        fmtr.Serialize(O, obj)
-        O.Close()
+            fmtr.Serialize(O, obj)
+        End Using
     End Sub
 
 End Class
