@@ -31,10 +31,10 @@ Partial Public Class MainForm
     
        Private cancelRun As Boolean = False
 
-	Dim _RecievedCPUName As Boolean = False
+	Dim _ReceivedCPUName As Boolean = False
 	Dim _Native As NativeProperties = New NativeProperties
 
-	Private cls As New SaltHash
+	Private passwordHash As New SaltHash
 
 	''' <summary>
 	''' InitializeComponent must run before any control on the form is used.

@@ -35,7 +35,7 @@ Partial Public Class MainForm
         Me.ProgramToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.EndToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.FunktionenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.AllwaysOnTopToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.AlwaysOnTopToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem6 = New System.Windows.Forms.ToolStripSeparator
         Me.EditToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.SetPasswordToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
@@ -51,7 +51,7 @@ Partial Public Class MainForm
         Me.LizenzvertragToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.TabControl1 = New System.Windows.Forms.TabControl
         Me.TabPage5 = New System.Windows.Forms.TabPage
-        Me.LinkLabel4 = New System.Windows.Forms.TextBox
+        Me.txtFileInfo = New System.Windows.Forms.TextBox
         Me.llCSVFile = New System.Windows.Forms.LinkLabel
         Me.llrefresh = New System.Windows.Forms.LinkLabel
         Me.llExport = New System.Windows.Forms.LinkLabel
@@ -73,7 +73,7 @@ Partial Public Class MainForm
         Me.TabPage6 = New System.Windows.Forms.TabPage
         Me.LocalProcessProperties = New System.Windows.Forms.Label
         Me.propertyGrid1 = New System.Windows.Forms.PropertyGrid
-        Me.ComboBox2 = New System.Windows.Forms.ListBox
+        Me.lstModules = New System.Windows.Forms.ListBox
         Me.Panel5 = New System.Windows.Forms.Panel
         Me.Label1 = New System.Windows.Forms.Label
         Me.PictureBox1 = New System.Windows.Forms.PictureBox
@@ -81,7 +81,7 @@ Partial Public Class MainForm
         Me.Label3 = New System.Windows.Forms.Label
         Me.lblPRC = New System.Windows.Forms.Label
         Me.tbUtilization = New System.Windows.Forms.TabPage
-        Me.lblCPU_LoadintgStatus = New System.Windows.Forms.Label
+        Me.lblCPU_LoadingStatus = New System.Windows.Forms.Label
         Me.GroupBox22 = New System.Windows.Forms.GroupBox
         Me.PictureBoxPageFileStatus = New System.Windows.Forms.PictureBox
         Me.llRAMStatus = New System.Windows.Forms.Label
@@ -109,7 +109,7 @@ Partial Public Class MainForm
         Me.LabelCpuSpeed = New System.Windows.Forms.Label
         Me.LabelName = New System.Windows.Forms.Label
         Me.LabelDescription = New System.Windows.Forms.Label
-        Me.LabelManfacturer = New System.Windows.Forms.Label
+        Me.LabelManufacturer = New System.Windows.Forms.Label
         Me.LabelNumCpu = New System.Windows.Forms.Label
         Me.GroupBoxCpu1Load = New System.Windows.Forms.GroupBox
         Me.PanelCpu1Load = New System.Windows.Forms.Panel
@@ -452,19 +452,19 @@ Partial Public Class MainForm
         '
         'FunktionenToolStripMenuItem
         '
-        Me.FunktionenToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AllwaysOnTopToolStripMenuItem, Me.ToolStripSeparator1, Me.ToolStripRegister, Me.ToolStripMenuItem6})
+        Me.FunktionenToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AlwaysOnTopToolStripMenuItem, Me.ToolStripSeparator1, Me.ToolStripRegister, Me.ToolStripMenuItem6})
         Me.FunktionenToolStripMenuItem.Name = "FunktionenToolStripMenuItem"
         Me.FunktionenToolStripMenuItem.Size = New System.Drawing.Size(71, 20)
         Me.FunktionenToolStripMenuItem.Text = "Functions"
         '
-        'AllwaysOnTopToolStripMenuItem
+        'AlwaysOnTopToolStripMenuItem
         '
-        Me.AllwaysOnTopToolStripMenuItem.Checked = True
-        Me.AllwaysOnTopToolStripMenuItem.CheckOnClick = True
-        Me.AllwaysOnTopToolStripMenuItem.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.AllwaysOnTopToolStripMenuItem.Name = "AllwaysOnTopToolStripMenuItem"
-        Me.AllwaysOnTopToolStripMenuItem.Size = New System.Drawing.Size(161, 22)
-        Me.AllwaysOnTopToolStripMenuItem.Text = "Allways on Top"
+        Me.AlwaysOnTopToolStripMenuItem.Checked = True
+        Me.AlwaysOnTopToolStripMenuItem.CheckOnClick = True
+        Me.AlwaysOnTopToolStripMenuItem.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.AlwaysOnTopToolStripMenuItem.Name = "AlwaysOnTopToolStripMenuItem"
+        Me.AlwaysOnTopToolStripMenuItem.Size = New System.Drawing.Size(161, 22)
+        Me.AlwaysOnTopToolStripMenuItem.Text = "Allways on Top"
         '
         'ToolStripMenuItem6
         '
@@ -566,7 +566,7 @@ Partial Public Class MainForm
         '
         'TabPage5
         '
-        Me.TabPage5.Controls.Add(Me.LinkLabel4)
+        Me.TabPage5.Controls.Add(Me.txtFileInfo)
         Me.TabPage5.Controls.Add(Me.llCSVFile)
         Me.TabPage5.Controls.Add(Me.llrefresh)
         Me.TabPage5.Controls.Add(Me.llExport)
@@ -582,18 +582,18 @@ Partial Public Class MainForm
         Me.TabPage5.Text = "   TaskManager"
         Me.TabPage5.UseVisualStyleBackColor = True
         '
-        'LinkLabel4
+        'txtFileInfo
         '
-        Me.LinkLabel4.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.txtFileInfo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.LinkLabel4.BackColor = System.Drawing.SystemColors.ControlLightLight
-        Me.LinkLabel4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.LinkLabel4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LinkLabel4.Location = New System.Drawing.Point(2, 504)
-        Me.LinkLabel4.Multiline = True
-        Me.LinkLabel4.Name = "LinkLabel4"
-        Me.LinkLabel4.Size = New System.Drawing.Size(838, 37)
-        Me.LinkLabel4.TabIndex = 73
+        Me.txtFileInfo.BackColor = System.Drawing.SystemColors.ControlLightLight
+        Me.txtFileInfo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtFileInfo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtFileInfo.Location = New System.Drawing.Point(2, 504)
+        Me.txtFileInfo.Multiline = True
+        Me.txtFileInfo.Name = "txtFileInfo"
+        Me.txtFileInfo.Size = New System.Drawing.Size(838, 37)
+        Me.txtFileInfo.TabIndex = 73
         '
         'llCSVFile
         '
@@ -764,7 +764,7 @@ Partial Public Class MainForm
         '
         Me.TabPage6.Controls.Add(Me.LocalProcessProperties)
         Me.TabPage6.Controls.Add(Me.propertyGrid1)
-        Me.TabPage6.Controls.Add(Me.ComboBox2)
+        Me.TabPage6.Controls.Add(Me.lstModules)
         Me.TabPage6.Controls.Add(Me.Panel5)
         Me.TabPage6.Controls.Add(Me.Panel4)
         Me.TabPage6.Location = New System.Drawing.Point(4, 22)
@@ -798,14 +798,14 @@ Partial Public Class MainForm
         Me.propertyGrid1.Size = New System.Drawing.Size(559, 458)
         Me.propertyGrid1.TabIndex = 39
         '
-        'ComboBox2
+        'lstModules
         '
-        Me.ComboBox2.BackColor = System.Drawing.Color.WhiteSmoke
-        Me.ComboBox2.FormattingEnabled = True
-        Me.ComboBox2.Location = New System.Drawing.Point(3, 42)
-        Me.ComboBox2.Name = "ComboBox2"
-        Me.ComboBox2.Size = New System.Drawing.Size(270, 459)
-        Me.ComboBox2.TabIndex = 38
+        Me.lstModules.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.lstModules.FormattingEnabled = True
+        Me.lstModules.Location = New System.Drawing.Point(3, 42)
+        Me.lstModules.Name = "lstModules"
+        Me.lstModules.Size = New System.Drawing.Size(270, 459)
+        Me.lstModules.TabIndex = 38
         '
         'Panel5
         '
@@ -868,7 +868,7 @@ Partial Public Class MainForm
         '
         'tbUtilization
         '
-        Me.tbUtilization.Controls.Add(Me.lblCPU_LoadintgStatus)
+        Me.tbUtilization.Controls.Add(Me.lblCPU_LoadingStatus)
         Me.tbUtilization.Controls.Add(Me.GroupBox22)
         Me.tbUtilization.Controls.Add(Me.GroupBox17)
         Me.tbUtilization.Controls.Add(Me.GroupBox15)
@@ -880,16 +880,16 @@ Partial Public Class MainForm
         Me.tbUtilization.Text = "  Utilization  "
         Me.tbUtilization.UseVisualStyleBackColor = True
         '
-        'lblCPU_LoadintgStatus
+        'lblCPU_LoadingStatus
         '
-        Me.lblCPU_LoadintgStatus.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblCPU_LoadintgStatus.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.lblCPU_LoadintgStatus.Location = New System.Drawing.Point(8, 527)
-        Me.lblCPU_LoadintgStatus.Name = "lblCPU_LoadintgStatus"
-        Me.lblCPU_LoadintgStatus.Size = New System.Drawing.Size(831, 18)
-        Me.lblCPU_LoadintgStatus.TabIndex = 34
-        Me.lblCPU_LoadintgStatus.Text = "-"
-        Me.lblCPU_LoadintgStatus.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.lblCPU_LoadingStatus.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblCPU_LoadingStatus.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lblCPU_LoadingStatus.Location = New System.Drawing.Point(8, 527)
+        Me.lblCPU_LoadingStatus.Name = "lblCPU_LoadingStatus"
+        Me.lblCPU_LoadingStatus.Size = New System.Drawing.Size(831, 18)
+        Me.lblCPU_LoadingStatus.TabIndex = 34
+        Me.lblCPU_LoadingStatus.Text = "-"
+        Me.lblCPU_LoadingStatus.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
         'GroupBox22
         '
@@ -932,7 +932,7 @@ Partial Public Class MainForm
         Me.GroupBox17.Controls.Add(Me.LabelCpuSpeed)
         Me.GroupBox17.Controls.Add(Me.LabelName)
         Me.GroupBox17.Controls.Add(Me.LabelDescription)
-        Me.GroupBox17.Controls.Add(Me.LabelManfacturer)
+        Me.GroupBox17.Controls.Add(Me.LabelManufacturer)
         Me.GroupBox17.Controls.Add(Me.LabelNumCpu)
         Me.GroupBox17.Controls.Add(Me.GroupBoxCpu1Load)
         Me.GroupBox17.Controls.Add(Me.GroupBoxCpu0Load)
@@ -1223,16 +1223,16 @@ Partial Public Class MainForm
         Me.LabelDescription.TabIndex = 19
         Me.LabelDescription.Text = "---"
         '
-        'LabelManfacturer
+        'LabelManufacturer
         '
-        Me.LabelManfacturer.Anchor = CType((System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.LabelManfacturer.AutoEllipsis = True
-        Me.LabelManfacturer.ForeColor = System.Drawing.Color.Black
-        Me.LabelManfacturer.Location = New System.Drawing.Point(16, 86)
-        Me.LabelManfacturer.Name = "LabelManfacturer"
-        Me.LabelManfacturer.Size = New System.Drawing.Size(224, 16)
-        Me.LabelManfacturer.TabIndex = 18
-        Me.LabelManfacturer.Text = "---"
+        Me.LabelManufacturer.Anchor = CType((System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.LabelManufacturer.AutoEllipsis = True
+        Me.LabelManufacturer.ForeColor = System.Drawing.Color.Black
+        Me.LabelManufacturer.Location = New System.Drawing.Point(16, 86)
+        Me.LabelManufacturer.Name = "LabelManufacturer"
+        Me.LabelManufacturer.Size = New System.Drawing.Size(224, 16)
+        Me.LabelManufacturer.TabIndex = 18
+        Me.LabelManufacturer.Text = "---"
         '
         'LabelNumCpu
         '

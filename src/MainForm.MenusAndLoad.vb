@@ -80,9 +80,9 @@ Partial Public Class MainForm
     End Sub
 
     'toggle allways on top
-    Private Sub AllwaysOnTopToolStripMenuItem_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AllwaysOnTopToolStripMenuItem.CheckedChanged
+    Private Sub AlwaysOnTopToolStripMenuItem_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AlwaysOnTopToolStripMenuItem.CheckedChanged
         Try
-            If AllwaysOnTopToolStripMenuItem.Checked Then
+            If AlwaysOnTopToolStripMenuItem.Checked Then
                 Me.TopMost = True
             Else
                 Me.TopMost = False
@@ -96,8 +96,8 @@ Partial Public Class MainForm
     Private Sub ToolStripRegister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripRegister.Click
 
         Try
-            Dim ccc As New Firewallfrm
-            ccc.Show()
+            Dim registerForm As New Firewallfrm
+            registerForm.Show()
         Catch ex As Exception
         End Try
     End Sub
@@ -113,17 +113,17 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub EnterPasswordToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetPasswordToolStripMenuItem.Click
+    Private Sub SetPasswordToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetPasswordToolStripMenuItem.Click
         ' Cancelling the InputBox returns an empty string, which is passed on like any typed
         ' entry.
         Dim password1 As String = InputBox("Los, PWD", "")
-        cls.newPassword(password1)
+        passwordHash.newPassword(password1)
 
     End Sub
 
     Private Sub CheckPasswordToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckPasswordToolStripMenuItem.Click
         Dim password1 As String = InputBox("PWD", "")
-        MsgBox(cls.checkPassword(password1))
+        MsgBox(passwordHash.checkPassword(password1))
     End Sub
 
     Private Sub StoreToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StoreToolStripMenuItem.Click
@@ -148,9 +148,9 @@ Partial Public Class MainForm
 
     Private Sub CheckForUpdatesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckForUpdatesToolStripMenuItem.Click
         Try
-            Dim ccc As New UpDater
+            Dim updateForm As New UpDater
 
-            ccc.Show()
+            updateForm.Show()
 
         Catch ex As Exception
         End Try
@@ -347,11 +347,11 @@ Partial Public Class MainForm
             Try
 
                 Dim _strLogDir As String = String.Empty
-                Dim strComputerName As String = String.Empty
+                Dim strWindowsDir As String = String.Empty
 
                 ' With SystemRoot "C:\Windows" the folder becomes "C:\Windows\Prefetch\".
-                strComputerName = System.Environment.GetEnvironmentVariable("SystemRoot")
-                _strLogDir = strComputerName & "\Prefetch\"
+                strWindowsDir = System.Environment.GetEnvironmentVariable("SystemRoot")
+                _strLogDir = strWindowsDir & "\Prefetch\"
 
                 Me.lvPrefetch.Columns(0).Text = _strLogDir
                 Me.lvPrefetch.Columns(0).Width = 250
@@ -384,17 +384,17 @@ Partial Public Class MainForm
             Try
 
                 Me.GroupBox17.Text = "Loading CPU, RAM and Pagefile Information. Please wait ..."
-                Me.lblCPU_LoadintgStatus.Text = "...gathering processor load, RAM-Load and Pagefile Information. Please wait ..."
+                Me.lblCPU_LoadingStatus.Text = "...gathering processor load, RAM-Load and Pagefile Information. Please wait ..."
                 Loading_RAM_and_CPU()
                 ' The flag is only set when loading finished without an exception.
-                _RecievedCPUName = True ' set flag
+                _ReceivedCPUName = True ' set flag
                 Me.GroupBox17.Text = "CPU and RAM"
-                Me.lblCPU_LoadintgStatus.Text = ""
+                Me.lblCPU_LoadingStatus.Text = ""
 
 
             Catch ex As Exception
                 Me.GroupBox17.Text = ""
-                Me.lblCPU_LoadintgStatus.Text = "Error while Loading Performance Counters"
+                Me.lblCPU_LoadingStatus.Text = "Error while Loading Performance Counters"
             End Try
 
 

@@ -6,7 +6,7 @@ Partial Class MainForm
     Friend WithEvents HighToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents RealToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents propertyGrid1 As System.Windows.Forms.PropertyGrid
-    Friend WithEvents ComboBox2 As System.Windows.Forms.ListBox
+    Friend WithEvents lstModules As System.Windows.Forms.ListBox
     Friend WithEvents Panel5 As System.Windows.Forms.Panel
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
@@ -44,7 +44,7 @@ Partial Class MainForm
     Friend WithEvents LabelCpuSpeed As System.Windows.Forms.Label
     Friend WithEvents LabelName As System.Windows.Forms.Label
     Friend WithEvents LabelDescription As System.Windows.Forms.Label
-    Friend WithEvents LabelManfacturer As System.Windows.Forms.Label
+    Friend WithEvents LabelManufacturer As System.Windows.Forms.Label
     Friend WithEvents LabelNumCpu As System.Windows.Forms.Label
     Friend WithEvents GroupBoxCpu1Load As System.Windows.Forms.GroupBox
     Friend WithEvents PanelCpu1Load As System.Windows.Forms.Panel

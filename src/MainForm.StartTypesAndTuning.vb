@@ -289,14 +289,14 @@ Partial Public Class MainForm
     Function writePrefetchTrue()
         Try
             Dim outvalue As String = String.Empty
-            Dim safeystate As String = GetVersion()
+            Dim osVersion As String = GetVersion()
             Dim value As Integer
             Dim reg As Microsoft.Win32.RegistryKey
             reg = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SYSTEM\CurrentControlSet\Control\Session Manager\Memory Management\PrefetchParameters", True)
             ' This matches GetVersion's result in lower case. GetVersion also reports "Windows
             ' Server 2003" for an NT 6 system whose ProductName contains "server", so those
             ' systems get 2 as well.
-            If safeystate.ToLower = "windows server 2003" Then
+            If osVersion.ToLower = "windows server 2003" Then
                 ' Option Strict is off, so the string converts to Integer 2, and SetValue stores a
                 ' DWORD, not a string.
                 value = "2"

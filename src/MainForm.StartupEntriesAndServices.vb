@@ -164,7 +164,7 @@ Partial Public Class MainForm
     End Sub
 
     'restore localmachine
-    Private Sub RestoreLM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRestoreLM.Click
+    Private Sub btnRestoreLM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRestoreLM.Click
         disableLocalMachine(False)
 
         readStartUpLocalMachine()
@@ -339,7 +339,7 @@ Partial Public Class MainForm
     End Sub
 
     'restore currentuser
-    Private Sub RestoreCU_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRestoreCU.Click
+    Private Sub btnRestoreCU_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRestoreCU.Click
         disableCurrentUser(False)
 
         readStartUpLocalMachine()

@@ -121,7 +121,7 @@ Partial Public Class MainForm
     ''' selection is being cleared, SelectedItems(0) throws in each block and the fields keep the
     ''' previous row's values.
     ''' </summary>
-    Private Sub ListView1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lvTasks.Click, lvTasks.SelectedIndexChanged
+    Private Sub lvTasks_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lvTasks.Click, lvTasks.SelectedIndexChanged
         Try
             ' Sub item 4 holds the process id and sub item 3 the path. The id text is converted to
             ' Integer implicitly, so non-numeric text throws here and P2Kill keeps its old value.
@@ -147,9 +147,9 @@ Partial Public Class MainForm
             LocalProcessProperties.Text = "LocalProcessProperties"
         End Try
         Try
-            ' ComboBox2 and modlist are filled in the same order, so an index in one addresses the
+            ' lstModules and modlist are filled in the same order, so an index in one addresses the
             ' same module in the other.
-            ComboBox2.Items.Clear()
+            lstModules.Items.Clear()
             modlist.Items.Clear()
 
             Dim myProc As Process = Nothing
@@ -158,7 +158,7 @@ Partial Public Class MainForm
                 If selProc IsNot Nothing Then selProc.Dispose()
                 myProc = Process.GetProcessById(P2Kill)
                 For Each m In myProc.Modules
-                    ComboBox2.Items.Add("(Module)    " & m.ModuleName)
+                    lstModules.Items.Add("(Module)    " & m.ModuleName)
                     Dim mlvi As ListViewItem
                     mlvi = modlist.Items.Add(m.ModuleName)
                     mlvi.Tag = m
@@ -226,8 +226,8 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub lvTasks_ItemSelectionChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.ListViewItemSelectionChangedEventArgs) Handles lvTasks.ItemSelectionChanged
         Try
-            P2KillDsiplayName = lvTasks.SelectedItems(0).Text
-            KillSelectedProcessToolStripMenuItem.Text = "Process to Stop: " + P2KillDsiplayName
+            P2KillDisplayName = lvTasks.SelectedItems(0).Text
+            KillSelectedProcessToolStripMenuItem.Text = "Process to Stop: " + P2KillDisplayName
         Catch ex As Exception
 
         End Try
@@ -313,7 +313,7 @@ Partial Public Class MainForm
         End Try
     End Sub
 
-    Private Sub cbAppend_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbAppend.Click
+    Private Sub cbAppend_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbAppend.Click
         Try
             If cbAppend.Checked = True Then
                 My.Settings.cbAppend = True
@@ -416,10 +416,10 @@ Partial Public Class MainForm
         End Try
     End Sub
 
-    Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
-        If ComboBox2.Items.Count < 1 Then Exit Sub
-        ' This relies on ComboBox2 and modlist holding the same modules at the same indexes.
-        Dim m As ProcessModule = modlist.Items(ComboBox2.SelectedIndex).Tag
+    Private Sub lstModules_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstModules.SelectedIndexChanged
+        If lstModules.Items.Count < 1 Then Exit Sub
+        ' This relies on lstModules and modlist holding the same modules at the same indexes.
+        Dim m As ProcessModule = modlist.Items(lstModules.SelectedIndex).Tag
         If Not (m Is Nothing) Then
             propertyGrid1.SelectedObject = m
             selMod = m
@@ -445,7 +445,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub llAnalizePageFileStatus_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub llAnalyzePageFileStatus_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
         AnalyzePageFileSize()
     End Sub
     ''' <summary>

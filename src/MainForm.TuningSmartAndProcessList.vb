@@ -172,7 +172,7 @@ Partial Public Class MainForm
     ''' Like cbPrefetch_Click, this handles Click, so ReadItStartUpManager setting the state from
     ''' code writes nothing.
     ''' </summary>
-    Private Sub cbDisablePagingExecutive_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbDisablePagingExecutive.Click
+    Private Sub cbDisablePagingExecutive_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbDisablePagingExecutive.Click
         'Setting DisablePagingExecutive
         If cbDisablePagingExecutive.CheckState = CheckState.Checked Then
             writeKernelFalse()
@@ -195,14 +195,14 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub llClearPrefetchedFiles_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llClearPrefetchedFiles.LinkClicked
-        Dim TempDir As String
-        Dim WindowsDrive As String
+        Dim PrefetchDir As String
+        Dim WindowsDir As String
         ' For example, "C:\Windows" becomes "C:\Windows\Prefetch\". The trailing backslash is part
         ' of the path handed to DeleteFiles and ListFiles.
-        WindowsDrive = Environment.GetEnvironmentVariable("SystemRoot")
-        TempDir = WindowsDrive + "\Prefetch\"
+        WindowsDir = Environment.GetEnvironmentVariable("SystemRoot")
+        PrefetchDir = WindowsDir + "\Prefetch\"
         Try
-            DeleteFiles(TempDir)
+            DeleteFiles(PrefetchDir)
             lvPrefetch.Columns(0).Text = "Prefetched File"
             lvPrefetch.Columns(0).Width = 250
         Catch ex As Exception
@@ -211,20 +211,20 @@ Partial Public Class MainForm
         ' This is a separate Try so the list is still rebuilt when the delete step throws.
         Try
             lvPrefetch.Items.Clear()
-            ListFiles(TempDir)
+            ListFiles(PrefetchDir)
         Catch ex As Exception
 
         End Try
     End Sub
 
     Private Sub llRefreshView_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llRefreshView.LinkClicked
-        Dim TempDir As String
-        Dim WindowsDrive As String
+        Dim PrefetchDir As String
+        Dim WindowsDir As String
         lvPrefetch.Items.Clear()
         Try
-            WindowsDrive = Environment.GetEnvironmentVariable("SystemRoot")
-            TempDir = WindowsDrive + "\Prefetch\"
-            ListFiles(TempDir)
+            WindowsDir = Environment.GetEnvironmentVariable("SystemRoot")
+            PrefetchDir = WindowsDir + "\Prefetch\"
+            ListFiles(PrefetchDir)
             lvPrefetch.Columns(0).Text = "Prefetched File"
             lvPrefetch.Columns(0).Width = 250
         Catch ex As Exception
@@ -546,9 +546,9 @@ Partial Public Class MainForm
             Info = Diagnostics.FileVersionInfo.GetVersionInfo(Filepath)
             ' A missing or unreadable file throws from GetVersionInfo. The text is then cleared
             ' rather than left showing the previous file.
-            LinkLabel4.Text = "File: " & vbTab & vbTab & Info.FileDescription & vbTab & vbTab & "Version number: " & Info.FileVersion & vbNewLine & "Manufacturer:" & vbTab & Info.CompanyName
+            txtFileInfo.Text = "File: " & vbTab & vbTab & Info.FileDescription & vbTab & vbTab & "Version number: " & Info.FileVersion & vbNewLine & "Manufacturer:" & vbTab & Info.CompanyName
         Catch ex As Exception
-            LinkLabel4.Text = ""
+            txtFileInfo.Text = ""
         End Try
     End Sub
 

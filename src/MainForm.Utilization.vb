@@ -162,11 +162,11 @@ Partial Public Class MainForm
 
     Private Sub DisplayCPUInfo()
 
-        If Not _RecievedCPUName Then
+        If Not _ReceivedCPUName Then
             Try
                 LabelNumCpu.Text = "Number of Cores: " & GetCPUNumberOfCPUs()
                 LabelCPUCount.Text = "Number of CPUs: " & _CPUNumberOfCPUs
-                LabelManfacturer.Text = "Manufacturer: " & _CPUManufacturer
+                LabelManufacturer.Text = "Manufacturer: " & _CPUManufacturer
                 LabelDescription.Text = _CPUDescription
                 LabelName.Text = _CPUName
                 LabelCpuSpeed.Text = "Speed: " & _CPUSpeed

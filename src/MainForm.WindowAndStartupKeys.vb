@@ -80,7 +80,7 @@ Partial Public Class MainForm
         End Try
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNormalState.Click
+    Private Sub btnNormalState_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNormalState.Click
         Try
             Me.WindowState = FormWindowState.Normal
         Catch ex As Exception

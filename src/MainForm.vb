@@ -11,7 +11,7 @@ Partial Public Class MainForm
     Friend WithEvents TimerUpdate As System.Windows.Forms.Timer
     Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents VersionsInfoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents lblCPU_LoadintgStatus As System.Windows.Forms.Label
+    Friend WithEvents lblCPU_LoadingStatus As System.Windows.Forms.Label
     Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents InfoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripSeparator
@@ -32,12 +32,9 @@ Partial Public Class MainForm
     Friend WithEvents cboCounters As System.Windows.Forms.ComboBox
     Friend WithEvents btnRefreshCategories As System.Windows.Forms.Button
     Friend WithEvents tmrUpdateUI As System.Windows.Forms.Timer
-    ''' <summary>
-    ''' Declared as a TextBox despite its name, so it raises no LinkClicked event.
-    ''' </summary>
-    Friend WithEvents LinkLabel4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtFileInfo As System.Windows.Forms.TextBox
     Friend WithEvents FunktionenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents AllwaysOnTopToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AlwaysOnTopToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolStripRegister As System.Windows.Forms.ToolStripMenuItem
@@ -83,7 +80,7 @@ Partial Public Class MainForm
 
     Dim P2Kill As Integer
     Dim P2KillName As String
-    Dim P2KillDsiplayName As String
+    Dim P2KillDisplayName As String
 
     ''' <summary>
     ''' A Process object caches what it has read, and Refresh discards that cache. After the process

@@ -14,15 +14,15 @@ Public Class SaltHash
     Private iterationCounts As Integer = 2000
 
     Friend Sub newPassword(ByVal pw As String)
-        Dim descryptInfo As Security.Cryptography.Rfc2898DeriveBytes
+        Dim keyDerivation As Security.Cryptography.Rfc2898DeriveBytes
         Dim ourHash() As Byte
         Try
 
             ' Each password gets a random salt of its own, saved in front of its hash.
             Dim salt(mySalt.Length - 1) As Byte
             RandomNumberGenerator.Create().GetBytes(salt)
-            descryptInfo = New Security.Cryptography.Rfc2898DeriveBytes(pw, salt, iterationCounts)
-            ourHash = salt.Concat(descryptInfo.GetBytes(32)).ToArray
+            keyDerivation = New Security.Cryptography.Rfc2898DeriveBytes(pw, salt, iterationCounts)
+            ourHash = salt.Concat(keyDerivation.GetBytes(32)).ToArray
 
             Using fout As New FileStream(mySaltHashFile, FileMode.Create)
                 Dim f As New BinaryFormatter()
@@ -36,7 +36,7 @@ Public Class SaltHash
     End Sub
 
     Friend Function checkPassword(ByVal pw As String) As Boolean
-        Dim descryptInfo As Security.Cryptography.Rfc2898DeriveBytes
+        Dim keyDerivation As Security.Cryptography.Rfc2898DeriveBytes
         Dim ourHash() As Byte
         Dim myHash() As Byte
         Dim result As Integer
@@ -50,8 +50,8 @@ Public Class SaltHash
 
             ' The salt stands in front of the 32 hash bytes; a hash saved alone was made with mySalt.
             Dim salt() As Byte = myHash.Take(myHash.Length - 32).ToArray
-            descryptInfo = New Security.Cryptography.Rfc2898DeriveBytes(pw, If(salt.Length = 0, mySalt, salt), iterationCounts)
-            ourHash = salt.Concat(descryptInfo.GetBytes(32)).ToArray
+            keyDerivation = New Security.Cryptography.Rfc2898DeriveBytes(pw, If(salt.Length = 0, mySalt, salt), iterationCounts)
+            ourHash = salt.Concat(keyDerivation.GetBytes(32)).ToArray
 
             result = String.Compare(ByteArrayToString(myHash), ByteArrayToString(ourHash))
             If result <> 0 Then

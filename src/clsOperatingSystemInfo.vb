@@ -1,7 +1,7 @@
 Public Class clsOperatingSystemInfo
     Function OSMainInformation() As String
-        Dim intI1 As Integer = System.Environment.OSVersion.Version.Major
-        Dim intI2 As Integer = System.Environment.OSVersion.Version.Minor
+        Dim intMajor As Integer = System.Environment.OSVersion.Version.Major
+        Dim intMinor As Integer = System.Environment.OSVersion.Version.Minor
         Dim strOsName As String = String.Empty
 
         With System.Environment.OSVersion
@@ -9,7 +9,7 @@ Public Class clsOperatingSystemInfo
                 Case PlatformID.Win32S
 
                 Case PlatformID.Win32Windows
-                    Select Case intI2
+                    Select Case intMinor
 
                         Case 90
                             strOsName = "Windows ME"
@@ -18,10 +18,10 @@ Public Class clsOperatingSystemInfo
                     End Select
 
                 Case PlatformID.Win32NT
-                    Select Case intI1
+                    Select Case intMajor
 
                         Case 5
-                            Select Case intI2
+                            Select Case intMinor
                                 Case 0
                                     strOsName = "Windows 2000"
                                 Case 1
@@ -33,7 +33,7 @@ Public Class clsOperatingSystemInfo
                             End Select
 
                         Case 6
-                            Select Case intI2
+                            Select Case intMinor
                                 Case 0
                                     strOsName = "Windows Vista"
                                 Case 1

@@ -14,10 +14,10 @@ Public Class MenuTests
     Public Sub AlwaysOnTopAndTabNavigation()
         Using f As MainForm = ShowMainForm()
             Assert.True(f.TopMost)
-            f.AllwaysOnTopToolStripMenuItem.Checked = True
-            f.AllwaysOnTopToolStripMenuItem.Checked = False
+            f.AlwaysOnTopToolStripMenuItem.Checked = True
+            f.AlwaysOnTopToolStripMenuItem.Checked = False
             Assert.False(f.TopMost)
-            f.AllwaysOnTopToolStripMenuItem.Checked = True
+            f.AlwaysOnTopToolStripMenuItem.Checked = True
             Assert.True(f.TopMost)
 
             ' After the menu's own four items, one per tab under its trimmed caption; a caption of

@@ -56,10 +56,10 @@ Public Class TaskManagerTests
     Public Sub ModulesOfTheSelectedProcessShowInThePropertyGrid()
         Using f As MainForm = ShowMainForm()
             SelectChild(f)
-            Dim modules As List(Of String) = f.ComboBox2.Items.Cast(Of String).ToList
+            Dim modules As List(Of String) = f.lstModules.Items.Cast(Of String).ToList
             Assert.NotEmpty(modules)
             Assert.All(modules, Sub(m) Assert.StartsWith("(Module)    ", m))
-            f.ComboBox2.SelectedIndex = modules.Count - 1
+            f.lstModules.SelectedIndex = modules.Count - 1
             Dim shown As ProcessModule = Assert.IsAssignableFrom(Of ProcessModule)(f.propertyGrid1.SelectedObject)
             Assert.Equal(modules.Last, "(Module)    " & shown.ModuleName)
         End Using
@@ -126,7 +126,7 @@ Public Class TaskManagerTests
         Using f As MainForm = ShowMainForm()
             ShowTab(f, f.TabPage5)
             f.cbAppend.Checked = False
-            CallPrivate(f, "cbAppend_CheckedChanged", f.cbAppend, EventArgs.Empty)
+            CallPrivate(f, "cbAppend_Click", f.cbAppend, EventArgs.Empty)
             AnswerFileDialog(csv, Sub() CallPrivate(f, "llExport_LinkClicked", f.llExport, Nothing))
             Dim lines As String() = File.ReadAllLines(csv)
             Assert.Equal("Applications/Processes - click for more Information;", lines(0))
@@ -138,7 +138,7 @@ Public Class TaskManagerTests
 
             ' Appending asks for no file and keeps the setting.
             f.cbAppend.Checked = True
-            CallPrivate(f, "cbAppend_CheckedChanged", f.cbAppend, EventArgs.Empty)
+            CallPrivate(f, "cbAppend_Click", f.cbAppend, EventArgs.Empty)
             Assert.True(SMGRpro.My.Settings.cbAppend)
             CallPrivate(f, "llExport_LinkClicked", f.llExport, Nothing)
             Assert.Equal(2 * lines.Length, File.ReadAllLines(csv).Length)

@@ -28,7 +28,7 @@ Public Class WindowTests
         Using f As New MainForm
             CallPrivate(f, "btnMax_Click", f.btnMax, EventArgs.Empty)
             Assert.Equal(FormWindowState.Maximized, f.WindowState)
-            CallPrivate(f, "Button3_Click", f.btnNormalState, EventArgs.Empty)
+            CallPrivate(f, "btnNormalState_Click", f.btnNormalState, EventArgs.Empty)
             Assert.Equal(FormWindowState.Normal, f.WindowState)
             CallPrivate(f, "btnMin_Click", f.btnMin, EventArgs.Empty)
             Assert.Equal(FormWindowState.Minimized, f.WindowState)
