@@ -72,7 +72,7 @@ Partial Public Class MainForm
             ' before comparing. If two tabs share a caption, the last one is selected.
             If Trim(tp.Text) = e.ClickedItem.Text Then
 
-                TabControl1.SelectTab(tp.Name.ToString)
+                TabControl1.SelectTab(tp.Name)
 
             End If
         Next
@@ -128,7 +128,7 @@ Partial Public Class MainForm
 
     Private Sub StoreToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StoreToolStripMenuItem.Click
         ' Reading CommonAppDataPath creates that folder if it does not exist yet.
-        MsgBox(System.Windows.Forms.Application.CommonAppDataPath.ToString())
+        MsgBox(System.Windows.Forms.Application.CommonAppDataPath)
 
     End Sub
 

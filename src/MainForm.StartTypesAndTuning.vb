@@ -297,12 +297,10 @@ Partial Public Class MainForm
             ' Server 2003" for an NT 6 system whose ProductName contains "server", so those
             ' systems get 2 as well.
             If osVersion.ToLower = "windows server 2003" Then
-                ' Option Strict is off, so the string converts to Integer 2, and SetValue stores a
-                ' DWORD, not a string.
-                value = "2"
+                value = 2
                 reg.SetValue("EnablePrefetcher", value)
             Else
-                value = "3"
+                value = 3
                 reg.SetValue("EnablePrefetcher", value)
             End If
             reg.Close()
@@ -317,8 +315,7 @@ Partial Public Class MainForm
         Try
             Dim outvalue As String = String.Empty
             Dim value As Integer
-            ' The string converts implicitly to the Integer 3.
-            value = "3"
+            value = 3
 
             My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SYSTEM\CurrentControlSet\Control\Session Manager\Memory Management\PrefetchParameters", "EnableSuperfetch", value)
             Return outvalue
@@ -416,13 +413,13 @@ Partial Public Class MainForm
             Dim vOS As OperatingSystem
             vOS = Environment.OSVersion
 
-            ' PlatformID 1 is Win32Windows (the 9x line) and 2 is Win32NT. Every other platform
-            ' returns "Unknown".
-            Select Case CInt(vOS.Platform)
+            ' Win32Windows is the 9x line. Every platform other than it and Win32NT returns
+            ' "Unknown".
+            Select Case vOS.Platform
 
-                Case 1 ' ( 0x00000001 )
+                Case PlatformID.Win32Windows
                     ' Win9x
-                    Select Case CInt(Environment.OSVersion.Version.Minor)
+                    Select Case Environment.OSVersion.Version.Minor
                         Case Is = 0
                             'Windows 95
                             Return "Windows 95"
@@ -440,8 +437,8 @@ Partial Public Class MainForm
                             Return "Windows Me"
                     End Select
 
-                Case 2 ' (0x00000002)
-                    Select Case CInt(Environment.OSVersion.Version.Major)
+                Case PlatformID.Win32NT
+                    Select Case Environment.OSVersion.Version.Major
                         Case Is = 3
                             'NT35
                             Return "Windows NT 3.51"
@@ -451,7 +448,7 @@ Partial Public Class MainForm
                         Case Is = 5
                             'Win2k XP 2003
 
-                            Select Case CInt(Environment.OSVersion.Version.Minor)
+                            Select Case Environment.OSVersion.Version.Minor
                                 Case Is = 0
                                     'Windows 2000
                                     Return "Windows 2000"

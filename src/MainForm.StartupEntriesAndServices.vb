@@ -123,7 +123,7 @@ Partial Public Class MainForm
     'handle delete-button localmachine
     Private Sub btnRemoveLM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemoveLM.Click
         Try
-            Dim antwort As New DialogResult
+            Dim antwort As DialogResult
             antwort = MessageBox.Show("The " & RLM & " startup-entry for all users will be removed permanently." & vbCrLf & _
                 "Are you sure?", _
                "Please note", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
@@ -205,7 +205,6 @@ Partial Public Class MainForm
                     ' gives an empty string, so nothing is written.
                     value = regShell.GetValue(DName)
 
-                    value = regShell.GetValue(DName)
                     ' A disabled entry is stored as its command prefixed with "rem". Example:
                     ' "rem C:\a.exe" has length 12. Right keeps the last 9 characters, "
                     ' C:\a.exe", and Trim yields "C:\a.exe".
@@ -223,7 +222,6 @@ Partial Public Class MainForm
 
                     value = regShell.GetValue(DName)
 
-                    value = regShell.GetValue(DName)
                     ' A missing value reads as Nothing, which VB treats as equal to "". Absent
                     ' or empty entries are therefore skipped, and entries already starting
                     ' with "rem" are not prefixed twice.
@@ -254,7 +252,7 @@ Partial Public Class MainForm
     Private Sub btnRemoveCU_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemoveCU.Click
         Try
 
-            Dim antwort As New DialogResult
+            Dim antwort As DialogResult
             antwort = MessageBox.Show("The " & RCU & " startup-entry for " & My.User.Name & " will be removed permanently." & vbCrLf & _
             "Are you sure?", _
            "Please note", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
@@ -374,7 +372,6 @@ Partial Public Class MainForm
 
                     value = regShell.GetValue(DName)
 
-                    value = regShell.GetValue(DName)
                     ' Same rule as the all-users grid: only a value starting with "rem" is
                     ' rewritten, with the prefix and surrounding blanks removed.
                     If Strings.Left(value, 3) = "rem" Then
@@ -390,7 +387,6 @@ Partial Public Class MainForm
 
                     value = regShell.GetValue(DName)
 
-                    value = regShell.GetValue(DName)
                     ' Missing or empty values are skipped, and a value already starting with
                     ' "rem" is not prefixed again.
                     If value <> "" And Strings.Left(value, 3) <> "rem" Then
@@ -469,7 +465,7 @@ Partial Public Class MainForm
                 ' Column 0 here holds the service key name because EnumServicesSM queries
                 ' Win32_Service by Name with it.
                 lviScv.Text = scServices.ServiceName
-                lviScv.SubItems.Add(scServices.DisplayName.ToString)
+                lviScv.SubItems.Add(scServices.DisplayName)
                 lviScv.SubItems.Add(scServices.Status.ToString)
                 ListViewStarttype.Items.Add(lviScv)
 
@@ -513,11 +509,6 @@ Partial Public Class MainForm
             For Each lvItem In ListViewStarttype.Items
 
 
-                Dim newLVI As New ListViewItem
-                ' newLVI refers to the same item as lvItem, so every change below edits the
-                ' row already shown in ListViewStarttype.
-                newLVI = lvItem
-
                 Dim lvi As Integer
                 Try
                     Try
@@ -528,8 +519,7 @@ Partial Public Class MainForm
                         ' is removed before a new one is added and repeated runs do not stack
                         ' columns.
                         If lvi >= 3 Then
-                            lvi = lvi
-                            newLVI.SubItems.Remove(lvItem.SubItems(lvi))
+                            lvItem.SubItems.Remove(lvItem.SubItems(lvi))
                         End If
 
 
@@ -552,15 +542,15 @@ Partial Public Class MainForm
                         Application.DoEvents()
                     End While
 
-                    newLVI.SubItems.Add(LVIText)
+                    lvItem.SubItems.Add(LVIText)
 
-                    With newLVI
+                    With lvItem
                         ' Without this the item's own style is used and the subitem colours
                         ' below are ignored.
                         .UseItemStyleForSubItems = False
                         ' Win32_Service StartMode is compared lower-cased. Modes other than
                         ' these three, such as Boot or System, keep the default colour.
-                        Select Case newLVI.SubItems(3).Text.ToLower
+                        Select Case lvItem.SubItems(3).Text.ToLower
                             Case "auto"
                                 .SubItems(3).ForeColor = Color.Blue
                             Case "disabled"
@@ -573,7 +563,7 @@ Partial Public Class MainForm
                 Catch ex As Exception
 
                 End Try
-                newLVI.EnsureVisible()
+                lvItem.EnsureVisible()
             Next
 
         Catch ex As Exception

@@ -20,8 +20,7 @@ Partial Public Class MainForm
                 ImageList1.Images.Count - 1)
             icon = Nothing
         Catch ex As Exception
-            Dim AddIconToImageListEx As Exception = ex
-            MsgBox(AddIconToImageListEx.Message)
+            MsgBox(ex.Message)
 
         End Try
     End Sub
@@ -239,7 +238,6 @@ Partial Public Class MainForm
     Private Sub llExport_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llExport.LinkClicked
 
         Dim saveFileDialog1 As New SaveFileDialog
-        Dim listView1 As ListView = Nothing
         Try
             With saveFileDialog1
                 .AddExtension = True

@@ -245,19 +245,19 @@ Partial Public Class MainForm
                 Case Smart.ReadSmart_Results.RS_OK 'OK, NICHT AUSGEFÜLLT
                     ' Items find their group through the key "LW" plus the index, so the key built
                     ' here must match the one used in the lookups below.
-                    ListView1.Groups.Add("LW" & CStr(i), Smart.Names(i) & "  (" & Smart.Drives(i) & ")")
+                    ListView1.Groups.Add("LW" & i, Smart.Names(i) & "  (" & Smart.Drives(i) & ")")
                     Smart.AddSmartToListView(ListView1, i)
                 Case Smart.ReadSmart_Results.RS_NotCapable 'Die HDD ist nicht in der Lage, S.M.A.R.T zu benutzen
-                    ListView1.Groups.Add("LW" & CStr(i), Smart.Names(i) & "  (" & Smart.Drives(i) & ")")
+                    ListView1.Groups.Add("LW" & i, Smart.Names(i) & "  (" & Smart.Drives(i) & ")")
                     Dim lihdd As New ListViewItem
                     lihdd.Text = "S.M.A.R.T. not available"
-                    lihdd.Group = ListView1.Groups("LW" & CStr(i))
+                    lihdd.Group = ListView1.Groups("LW" & i)
                     ListView1.Items.Add(lihdd)
                 Case Smart.ReadSmart_Results.RS_AccessDenied 'Zugriff verweigert
-                    ListView1.Groups.Add("LW" & CStr(i), Smart.Names(i) & "  (" & Smart.Drives(i) & ")")
+                    ListView1.Groups.Add("LW" & i, Smart.Names(i) & "  (" & Smart.Drives(i) & ")")
                     Dim lidenied = New ListViewItem
                     lidenied.Text = "Zugriff verweigert, Administratorrechte benötigt!"
-                    lidenied.Group = ListView1.Groups("LW" & CStr(i))
+                    lidenied.Group = ListView1.Groups("LW" & i)
                     ListView1.Items.Add(lidenied)
                 ' Drives with no status get no group and no item.
                 Case Smart.ReadSmart_Results.RS_NoStatusGiven 'Kein Status gefunden
@@ -289,7 +289,6 @@ Partial Public Class MainForm
             Dim objWmiTime = CreateObject("WbemScripting.SWbemDateTime")
             objWmiTime.value = wmiTime
             convertedTime = objWmiTime.GetVarDate()
-            convertedTime = convertedTime
         Else
             convertedTime = Nothing
         End If
@@ -397,28 +396,17 @@ Partial Public Class MainForm
                     lvi.SubItems.Add("n.a.")
                 End Try
                 Try
-                    ' The value goes through a Long and back to a string, so a non-numeric value
-                    ' throws and shows "n.a.". MakeNiceSize then receives the string form.
-                    Dim prozess As String = oItem("MaximumWorkingSetSize").ToString()
-                    Dim zahl As Long = CLng(prozess)
-                    prozess = CStr(zahl)
-                    lvi.SubItems.Add(MakeNiceSize(prozess))
+                    lvi.SubItems.Add(MakeNiceSize(CLng(oItem("MaximumWorkingSetSize").ToString())))
                 Catch ex As Exception
                     lvi.SubItems.Add("n.a.")
                 End Try
                 Try
-                    Dim prozess As String = oItem("MinimumWorkingSetSize").ToString()
-                    Dim zahl As Long = CLng(prozess)
-                    prozess = CStr(zahl)
-                    lvi.SubItems.Add(MakeNiceSize(prozess))
+                    lvi.SubItems.Add(MakeNiceSize(CLng(oItem("MinimumWorkingSetSize").ToString())))
                 Catch ex As Exception
                     lvi.SubItems.Add("n.a.")
                 End Try
                 Try
-                    Dim prozess As String = oItem("PageFileUsage").ToString()
-                    Dim zahl As Long = CLng(prozess)
-                    prozess = CStr(zahl)
-                    lvi.SubItems.Add(MakeNiceSize(prozess))
+                    lvi.SubItems.Add(MakeNiceSize(CLng(oItem("PageFileUsage").ToString())))
                 Catch ex As Exception
                     lvi.SubItems.Add("n.a.")
                 End Try
@@ -428,8 +416,6 @@ Partial Public Class MainForm
                     lvi.SubItems.Add("n.a.")
                 End Try
                 Try
-                    ' Here MakeNiceSize gets the Long directly, not the string form used for the
-                    ' working-set limits.
                     lvi.SubItems.Add(MakeNiceSize(CLng(oItem("VirtualSize").ToString())))
                 Catch ex As Exception
                     lvi.SubItems.Add("n.a.")
@@ -476,10 +462,7 @@ Partial Public Class MainForm
                 End Try
 
                 Try
-                    Dim prozess As String = oItem("PeakPageFileUsage").ToString()
-                    Dim zahl As Long = CLng(prozess)
-                    prozess = CStr(zahl)
-                    lvi.SubItems.Add(MakeNiceSize(prozess))
+                    lvi.SubItems.Add(MakeNiceSize(CLng(oItem("PeakPageFileUsage").ToString())))
                 Catch ex As Exception
                     lvi.SubItems.Add("n.a.")
                 End Try
@@ -489,10 +472,7 @@ Partial Public Class MainForm
                     lvi.SubItems.Add("n.a.")
                 End Try
                 Try
-                    Dim prozess As String = oItem("PeakWorkingSetSize").ToString()
-                    Dim zahl As Long = CLng(prozess)
-                    prozess = CStr(zahl)
-                    lvi.SubItems.Add(MakeNiceSize(prozess))
+                    lvi.SubItems.Add(MakeNiceSize(CLng(oItem("PeakWorkingSetSize").ToString())))
                 Catch ex As Exception
                     lvi.SubItems.Add("n.a.")
                 End Try

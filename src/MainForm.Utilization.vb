@@ -272,7 +272,7 @@ Partial Public Class MainForm
         Try
             ' This builds on the free percentage above, so it is stale whenever that step failed.
             ' For example, 25 free gives 75 used.
-            _PercentPhysicalMemoryUsed = Convert.ToInt32(Math.Round(100 - _PercentFreePhysicalMemory))
+            _PercentPhysicalMemoryUsed = 100 - _PercentFreePhysicalMemory
         Catch ex As Exception
         End Try
 
@@ -564,7 +564,7 @@ Partial Public Class MainForm
             Dim selectedItem As CounterDisplayItem = CType(cboCounters.SelectedItem, CounterDisplayItem)
             counter = selectedItem.Counter
             txtCounterType.Text = counter.CounterType.ToString
-            txtCounterHelp.Text = counter.CounterHelp.ToString
+            txtCounterHelp.Text = counter.CounterHelp
             ToolStripStatusLabel1.Text = ""
             If (selectedItem.IsCustom) Then
                 txtBuiltInOrCustom.Text = "Custom"

@@ -97,7 +97,7 @@ Public Class Smart
             li.SubItems.Add(a.Value.ToString)
             li.SubItems.Add(a.Worst.ToString)
             li.SubItems.Add(a.Raw.ToString)
-            li.Group = list.Groups("LW" & CStr(index))
+            li.Group = list.Groups("LW" & index)
             list.Items.Add(li)
         Next
     End Sub
